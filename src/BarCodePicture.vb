@@ -1,0 +1,221 @@
+Option Explicit On
+Option Strict Off
+
+Imports System.ComponentModel
+Imports System.Drawing.Printing
+Imports System.Windows.Forms.PrintDialog
+Imports fenlaVio.Windows.Form.MessageBox
+
+<DefaultProperty("Code")> _
+Partial Public Class BarCodePicture
+    Inherits System.Windows.Forms.UserControl
+
+#Region "Declarations"
+    Protected WithEvents m_PrtDocument As New PrintDocument
+    '------------------------------------------------------------
+    Protected m_Code As String = "1234567890"
+    '------------------------------------------------------------
+    'Generali
+    Protected WithEvents m_MarginStyle As New Drawing.Style.BarCodePicture.MarginStyle
+    Protected WithEvents m_HeaderStyle As New Drawing.Style.BarCodePicture.HeaderStyle
+    Protected WithEvents m_FooterStyle As New Drawing.Style.BarCodePicture.FooterStyle
+    '------------------------------------------------------------
+    'Lettere
+    Protected m_Align As StringAlignment = StringAlignment.Center
+    '------------------------------------------------------------
+    Protected m_Weight As Drawing.Format.Common.Weight = Drawing.Format.Common.Weight.Normal
+#End Region
+
+#Region "Properties"
+    Public Property Code() As String
+        Get
+            Return m_Code
+        End Get
+        Set(ByVal value As String)
+            m_Code = value
+            ' Refresh repaints at once, so every property change redraws the barcode immediately.
+            Me.Refresh()
+        End Set
+    End Property
+    Public Property Align() As StringAlignment
+        Get
+            Return m_Align
+        End Get
+        Set(ByVal value As StringAlignment)
+            m_Align = value
+            Me.Refresh()
+        End Set
+    End Property
+    Public Property Weight() As Drawing.Format.Common.Weight
+        Get
+            Return m_Weight
+        End Get
+        Set(ByVal value As Drawing.Format.Common.Weight)
+            m_Weight = value
+            Me.Refresh()
+        End Set
+    End Property
+    <DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Content)> _
+    <Description("Determina lo stile del margine.")> _
+    Public Property MarginStyle() As Drawing.Style.BarCodePicture.MarginStyle
+        Get
+            Return m_MarginStyle
+        End Get
+        Set(ByVal value As Drawing.Style.BarCodePicture.MarginStyle)
+            ' Assigning a WithEvents field moves its Refresh handler to the new instance, so later
+            ' edits to that style still repaint.
+            m_MarginStyle = value
+        End Set
+    End Property
+    <DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Content)> _
+    <Description("Determina lo stile dell'intestazione.")> _
+    Public Property HeaderStyle() As Drawing.Style.BarCodePicture.HeaderStyle
+        Get
+            Return m_HeaderStyle
+        End Get
+        Set(ByVal value As Drawing.Style.BarCodePicture.HeaderStyle)
+            m_HeaderStyle = value
+        End Set
+    End Property
+    <DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Content)> _
+    <Description("Determina lo stile del piè.")> _
+    Public Property FooterStyle() As Drawing.Style.BarCodePicture.FooterStyle
+        Get
+            Return m_FooterStyle
+        End Get
+        Set(ByVal value As Drawing.Style.BarCodePicture.FooterStyle)
+            m_FooterStyle = value
+        End Set
+    End Property
+#End Region
+
+    Sub New()
+        MyBase.New()
+        InitializeComponent()
+        ' This is set after InitializeComponent, which would otherwise replace it with a height of
+        ' 29.
+        Me.Height = 50
+    End Sub
+
+    Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        '
+        'BarCodePicture
+        '
+        Me.Name = "IvaBox"
+        Me.Size = New System.Drawing.Size(258, 29)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Private Sub m_MarginStyle_Refresh() Handles m_MarginStyle.Refresh
+        Me.Refresh()
+    End Sub
+    Private Sub m_HeaderStyle_Refresh() Handles m_HeaderStyle.Refresh
+        Me.Refresh()
+    End Sub
+    Private Sub m_FooterStyle_Refresh() Handles m_FooterStyle.Refresh
+        Me.Refresh()
+    End Sub
+    Private Sub Control_FontChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FontChanged
+        Me.Refresh()
+    End Sub
+    Private Sub Control_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ' The drawing depends on the control size, and a UserControl does not repaint its whole
+        ' area on resize by itself.
+        Me.Refresh()
+    End Sub
+#Region "Method"
+    Public Sub Print()
+        Try
+            Dim d As New System.Windows.Forms.PrintDialog
+            d.Document = Me.m_PrtDocument
+            If d.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                ' Printing happens only when the user confirms the dialog, and cancelling does
+                ' nothing.
+                d.Document.Print()
+            End If
+        Catch ex As Exception
+            Dialog.Show(ex)
+        End Try
+    End Sub
+    Public Sub Save(ByVal filename As String)
+        Try
+            ' The image size equals the control's current size, so resize the control to change
+            ' the output size.
+            Dim b As New Bitmap(Me.Width, Me.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
+            Dim g As Graphics = Graphics.FromImage(b)
+            ' A new 32bpp ARGB bitmap starts transparent, and the white fill gives the saved image
+            ' an opaque background.
+            g.FillRectangle(New SolidBrush(System.Drawing.Color.White), 0, 0, Me.Width, Me.Height)
+            Me.DrawGraphic(g)
+            b.Save(filename)
+        Catch ex As Exception
+            ' Failures, such as a bad path, are shown in a dialog rather than raised to the
+            ' caller.
+            Dialog.Show(ex)
+        End Try
+    End Sub
+#End Region
+
+    Private Sub m_PrtDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrtDocument.PrintPage
+        ' Only one page is printed, because HasMorePages is left false. Screen, printer and file
+        ' all go through DrawGraphic, so they match.
+        Me.DrawGraphic(e.Graphics)
+    End Sub
+    Private Sub Control_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        Me.DrawGraphic(e.Graphics)
+    End Sub
+
+    ''' <summary>
+    ''' alphabet39 and coded39Char line up by index, with 44 characters and 44 nine-digit entries.
+    ''' Keep their order and length in step when editing either one.
+    ''' </summary>
+    Private alphabet39 As String = "0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZ-. $/+%*"
+    Private coded39Char As String() = _
+    {"000110100", _
+         "100100001", _
+         "001100001", _
+         "101100000", _
+         "000110001", _
+         "100110000", _
+         "001110000", _
+         "000100101", _
+         "100100100", _
+         "001100100", _
+         "100001001", _
+         "001001001", _
+         "101001000", _
+         "000011001", _
+         "100011000", _
+         "001011000", _
+         "000001101", _
+         "100001100", _
+         "001001100", _
+         "000011100", _
+         "100000011", _
+         "001000011", _
+         "101000010", _
+         "000010011", _
+         "100010010", _
+         "001010010", _
+         "000000111", _
+         "100000110", _
+         "001000110", _
+         "000010110", _
+         "110000001", _
+         "011000001", _
+         "111000000", _
+         "010010001", _
+         "110010000", _
+         "011010000", _
+         "010000101", _
+         "110000100", _
+         "011000100", _
+         "010101000", _
+         "010100010", _
+         "010001010", _
+         "000101010", _
+         "010010100"}
+
+End Class

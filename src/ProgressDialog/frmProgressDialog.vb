@@ -1,0 +1,6 @@
+Namespace ProgressDialog
+  ''' <exclude />
+  Friend Class frmProgressDialog
+
+  End Class
+End Namespace
