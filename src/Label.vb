@@ -11,7 +11,7 @@ Public Class Label
 
 #Region "Variables"
 
-    Private m_BorderColor As System.Drawing.Color = Drawing.Color.Black
+    Private m_BorderColor As System.Drawing.Color = System.Drawing.Color.Black
 
 #End Region
 
@@ -29,11 +29,11 @@ Public Class Label
 
 #Region "Properties"
 
-    Public Property BorderColor() As Drawing.Color
+    Public Property BorderColor() As System.Drawing.Color
         Get
             Return m_BorderColor
         End Get
-        Set(ByVal value As Drawing.Color)
+        Set(ByVal value As System.Drawing.Color)
             m_BorderColor = value
             ' Refresh forces a repaint so the new colour shows at once.
             Refresh()

@@ -6,8 +6,8 @@ Public Class MaskedTextBox
     ''' <summary>
     ''' Highlight colour used while the box has focus.
     ''' </summary>
-    Private m_BackColor_OnEnter As Drawing.Color = Drawing.Color.FromArgb(247, 249, 159)
-    Private m_BackColor_OnLeave As Drawing.Color = Drawing.SystemColors.Window
+    Private m_BackColor_OnEnter As System.Drawing.Color = System.Drawing.Color.FromArgb(247, 249, 159)
+    Private m_BackColor_OnLeave As System.Drawing.Color = System.Drawing.SystemColors.Window
 #End Region
 
 #Region "Events"
@@ -18,21 +18,21 @@ Public Class MaskedTextBox
     ''' <summary>
     ''' A new value takes effect at the next Enter, not while the box already has focus.
     ''' </summary>
-    Public Property BackColor_OnEnter() As Drawing.Color
+    Public Property BackColor_OnEnter() As System.Drawing.Color
         Get
             Return Me.m_BackColor_OnEnter
 
         End Get
-        Set(ByVal value As Drawing.Color)
+        Set(ByVal value As System.Drawing.Color)
             Me.m_BackColor_OnEnter = value
         End Set
     End Property
 
-    Public Property BackColor_OnLeave() As Drawing.Color
+    Public Property BackColor_OnLeave() As System.Drawing.Color
         Get
             Return Me.m_BackColor_OnLeave
         End Get
-        Set(ByVal value As Drawing.Color)
+        Set(ByVal value As System.Drawing.Color)
             Me.m_BackColor_OnLeave = value
 
         End Set

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 ''' Text box that changes background on focus and shows placeholder text in its own colour while
 ''' empty.
 ''' </summary>
-<Drawing.ToolboxBitmap(GetType(System.Windows.Forms.TextBox))> _
+<System.Drawing.ToolboxBitmap(GetType(System.Windows.Forms.TextBox))> _
 Public Class TextBox
     Inherits System.Windows.Forms.TextBox
 

@@ -53,7 +53,7 @@ Friend NotInheritable Class frmAbout
             Me.txtDescription.Text = _
                 My.Application.Info.Description & vbCrLf & vbCrLf & _
                 "Numero di licenza:" & vbCrLf & _
-                Security.License.SerialNumber(Me.m_code)
+                fenlaVio.Security.License.SerialNumber(Me.m_code)
         Else
             Me.txtDescription.Text = _
                 My.Application.Info.Description

@@ -31,10 +31,10 @@ Partial Class frmFiscalCodeBox
         Me.Label4 = New System.Windows.Forms.Label
         Me.Label5 = New System.Windows.Forms.Label
         Me.btnOK = New System.Windows.Forms.Button
-        Me.cmbCityCode = New fenlaVio.Common.Controls.ComboBox.ComboBox
-        Me.cmbBorndate = New fenlaVio.Common.Controls.DateTimePicker.DateTimePicker
-        Me.txtLastname = New fenlaVio.Common.Controls.TextBox.TextBox
-        Me.txtName = New fenlaVio.Common.Controls.TextBox.TextBox
+        Me.cmbCityCode = New fenlaVio.Windows.Form.ComboBox
+        Me.cmbBorndate = New fenlaVio.Windows.Form.DateTimePicker
+        Me.txtLastname = New fenlaVio.Windows.Form.TextBox
+        Me.txtName = New fenlaVio.Windows.Form.TextBox
         Me.SuspendLayout()
         '
         'Label1
@@ -193,14 +193,14 @@ Partial Class frmFiscalCodeBox
     End Sub
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents txtName As fenlaVio.Common.Controls.TextBox.TextBox
-    Friend WithEvents txtLastname As fenlaVio.Common.Controls.TextBox.TextBox
+    Friend WithEvents txtName As fenlaVio.Windows.Form.TextBox
+    Friend WithEvents txtLastname As fenlaVio.Windows.Form.TextBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents cmbBorndate As fenlaVio.Common.Controls.DateTimePicker.DateTimePicker
+    Friend WithEvents cmbBorndate As fenlaVio.Windows.Form.DateTimePicker
     Friend WithEvents rdbM As System.Windows.Forms.RadioButton
     Friend WithEvents rdbF As System.Windows.Forms.RadioButton
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents cmbCityCode As fenlaVio.Common.Controls.ComboBox.ComboBox
+    Friend WithEvents cmbCityCode As fenlaVio.Windows.Form.ComboBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents btnOK As System.Windows.Forms.Button
 End Class

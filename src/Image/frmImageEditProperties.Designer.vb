@@ -25,12 +25,12 @@ Partial Class frmImageEditProperties
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmImageEditProperties))
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.txtHeight = New fenlaVio.Windows.MultiBox
-        Me.txtWidth = New fenlaVio.Windows.MultiBox
+        Me.txtHeight = New fenlaVio.Windows.Form.MultiBox
+        Me.txtWidth = New fenlaVio.Windows.Form.MultiBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
-        Me.btnCancel = New fenlaVio.Windows.Button
-        Me.btnOK = New fenlaVio.Windows.Button
+        Me.btnCancel = New fenlaVio.Windows.Form.Button
+        Me.btnOK = New fenlaVio.Windows.Form.Button
         Me.chkSizeEgual = New System.Windows.Forms.CheckBox
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
@@ -61,7 +61,7 @@ Partial Class frmImageEditProperties
         Me.txtHeight.ControlForeColor = System.Drawing.SystemColors.WindowText
         Me.txtHeight.DateFormat = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.txtHeight.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.txtHeight.Format = fenlaVio.Drawing.Format.Common.Value.Numeric
+        Me.txtHeight.Format = fenlaVio.Drawing.Format.Common.Value.Number
         Me.txtHeight.ListValueEmpty = "[Seleziona]"
         Me.txtHeight.Location = New System.Drawing.Point(82, 61)
         Me.txtHeight.Multiline = False
@@ -84,7 +84,7 @@ Partial Class frmImageEditProperties
         Me.txtWidth.ControlForeColor = System.Drawing.SystemColors.WindowText
         Me.txtWidth.DateFormat = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.txtWidth.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.txtWidth.Format = fenlaVio.Drawing.Format.Common.Value.Numeric
+        Me.txtWidth.Format = fenlaVio.Drawing.Format.Common.Value.Number
         Me.txtWidth.ListValueEmpty = "[Seleziona]"
         Me.txtWidth.Location = New System.Drawing.Point(82, 27)
         Me.txtWidth.Multiline = False
@@ -182,12 +182,12 @@ Partial Class frmImageEditProperties
 
     End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents btnCancel As fenlaVio.Windows.Button
-    Friend WithEvents btnOK As fenlaVio.Windows.Button
+    Friend WithEvents btnCancel As fenlaVio.Windows.Form.Button
+    Friend WithEvents btnOK As fenlaVio.Windows.Form.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents txtWidth As fenlaVio.Windows.MultiBox
-    Friend WithEvents txtHeight As fenlaVio.Windows.MultiBox
+    Friend WithEvents txtWidth As fenlaVio.Windows.Form.MultiBox
+    Friend WithEvents txtHeight As fenlaVio.Windows.Form.MultiBox
     Friend WithEvents chkSizeEgual As System.Windows.Forms.CheckBox
 End Class
 End Namespace

@@ -55,7 +55,7 @@ Friend Class frmImageEditProperties
             End If
         Catch ex As Exception
             ' e.Cancel is never set, so focus still leaves the field after an error.
-            Dialog.Show(ex)
+            MessageBox.Dialog.Show(ex)
         End Try
     End Sub
 End Class

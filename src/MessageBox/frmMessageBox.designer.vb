@@ -25,9 +25,9 @@ Partial Class frmMessageBox
         Me.btnInfo = New System.Windows.Forms.Button
         Me.ingIcon = New System.Windows.Forms.PictureBox
         Me.pnlMessage = New System.Windows.Forms.Panel
-        Me.btn03 = New fenlaVio.Windows.Button
-        Me.btn02 = New fenlaVio.Windows.Button
-        Me.btn01 = New fenlaVio.Windows.Button
+        Me.btn03 = New fenlaVio.Windows.Form.Button
+        Me.btn02 = New fenlaVio.Windows.Form.Button
+        Me.btn01 = New fenlaVio.Windows.Form.Button
         CType(Me.ingIcon, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.pnlMessage.SuspendLayout()
         Me.SuspendLayout()
@@ -160,9 +160,9 @@ Partial Class frmMessageBox
     Friend WithEvents lblMessage As System.Windows.Forms.Label
     Friend WithEvents btnInfo As System.Windows.Forms.Button
     Friend WithEvents ingIcon As System.Windows.Forms.PictureBox
-    Friend WithEvents btn01 As fenlaVio.Windows.Button
-    Friend WithEvents btn02 As fenlaVio.Windows.Button
-    Friend WithEvents btn03 As fenlaVio.Windows.Button
+    Friend WithEvents btn01 As fenlaVio.Windows.Form.Button
+    Friend WithEvents btn02 As fenlaVio.Windows.Form.Button
+    Friend WithEvents btn03 As fenlaVio.Windows.Form.Button
     Friend WithEvents pnlMessage As System.Windows.Forms.Panel
 End Class
 End Namespace

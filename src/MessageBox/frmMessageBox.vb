@@ -10,7 +10,7 @@ Namespace MessageBox
 Partial Friend Class frmMessageBox
 
     'proprietà e variabili
-    Private m_icon As fenlaVio.Windows.Dialog.Icon = Dialog.Icon.Information
+    Private m_icon As Dialog.Icon = Dialog.Icon.Information
     ''' <summary>
     ''' If Buttons is never set, this stays OK (zero) while the buttons keep their designer captions
     ''' and have no DialogResult.
@@ -74,7 +74,7 @@ Partial Friend Class frmMessageBox
                     ingIcon.Image = My.Resources.exclamation_32
                 Case Dialog.Icon.Warning
                     ingIcon.Image = My.Resources.Warning_32
-                Case Dialog.Icon.Error
+                Case Dialog.Icon.Errors
                     ingIcon.Image = My.Resources.error_32
                 Case Dialog.Icon.Question
                     ingIcon.Image = My.Resources.question_32

@@ -24,7 +24,7 @@ Namespace PregressList
         Protected m_Index As Integer = (-1)
         Private m_ProgressList As ProgressList
         Private m_Id As Object
-        Private m_DoneImage As Image = Nothing
+        Private m_DoneImage As System.Drawing.Image = Nothing
         Private m_ProgressMinimum As Integer = 0
         Private m_ProgressMaximum As Integer = 100
         #End Region
@@ -133,11 +133,11 @@ Namespace PregressList
             End Set
         End Property
 
-        Public Property DoneImage As Image
+        Public Property DoneImage As System.Drawing.Image
             Get
                 Return m_DoneImage
             End Get
-            Set(value As Image)
+            Set(value As System.Drawing.Image)
                 ' Used for Done from the next Render. Nothing keeps the built-in OK icon.
                 m_DoneImage = value
             End Set

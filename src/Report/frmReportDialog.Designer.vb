@@ -18,7 +18,7 @@ Namespace Report
 
         <System.Diagnostics.DebuggerStepThrough()> _
         Private Sub InitializeComponent()
-            Dim resources As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(GetType(frmReportDialog))
+            Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmReportDialog))
             Me.rptViewer = New Microsoft.Reporting.WinForms.ReportViewer()
             Me.btnPrint = New System.Windows.Forms.ToolStripButton()
             Me.SuspendLayout()

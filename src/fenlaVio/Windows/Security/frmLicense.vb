@@ -28,7 +28,7 @@ Friend Class frmLicense
             If My.Application.Info.Title <> "" Then
                 t = My.Application.Info.Title
             Else
-                t = IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
+                t = System.IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
             End If
             t = "Attivazione di " & t
         Else
