@@ -21,12 +21,31 @@ Public Module Ui
                     f.Close()
                 End Try
             End Sub
-        t.Start()
+        ' A window left open by a failed action is closed after 20 s, so no test can hang.
+        Dim deadline = Now.AddSeconds(20)
+        Dim guard As New Timer With {.Interval = 500}
+        AddHandler guard.Tick,
+            Sub()
+                If Now < deadline Then Return
+                guard.Stop()
+                failure = New TimeoutException(formName & " was still open")
+                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Modal).ToArray()
+                    f.Close()
+                Next
+            End Sub
+        t.Start() : guard.Start()
         Dim result = show()
-        t.Dispose()
+        t.Dispose() : guard.Dispose()
         If failure IsNot Nothing Then Throw New Exception("answering " & formName, failure)
         Return result
     End Function
+
+    Public Sub Answer(formName As String, act As Action(Of Form), show As Action)
+        Answer(formName, act, Function()
+                                  show()
+                                  Return 0
+                              End Function)
+    End Sub
 
     Public Function Find(Of T As Control)(root As Control, name As String) As T
         Return CType(root.Controls.Find(name, True).First(), T)
@@ -35,5 +54,50 @@ Public Module Ui
     Public Sub Click(root As Control, name As String)
         Find(Of System.Windows.Forms.Button)(root, name).PerformClick()
     End Sub
+
+    ''' <summary>Shows the controls on a new form, as a host program would.</summary>
+    Public Function Host(ParamArray controls As Control()) As Form
+        Dim f As New System.Windows.Forms.Form With {.Width = 400, .Height = 300}
+        Dim top = 0
+        For Each c In controls
+            c.Top = top : top += c.Height + 4
+            f.Controls.Add(c)
+        Next
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>Reads a control's protected or private field, such as its inner button.</summary>
+    Public Function Field(o As Object, name As String) As Object
+        Dim t = o.GetType()
+        Do Until t Is Nothing
+            ' A WithEvents field is stored under its name with a leading underscore.
+            Dim fi = If(t.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance),
+                        t.GetField("_" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance))
+            If fi IsNot Nothing Then Return fi.GetValue(o)
+            t = t.BaseType
+        Loop
+        Throw New MissingFieldException(name)
+    End Function
+
+    ''' <summary>Raises a control's protected On... method, as a mouse click or hover would.</summary>
+    Public Sub Raise(c As Object, method As String, Optional e As EventArgs = Nothing)
+        e = If(e, EventArgs.Empty)
+        Dim m = c.GetType().GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).
+            First(Function(x) x.Name = method AndAlso x.GetParameters().Length = 1 AndAlso x.GetParameters()(0).ParameterType.IsInstanceOfType(e))
+        m.Invoke(c, {e})
+    End Sub
+
+    ''' <summary>Pumps messages until the condition holds or the time runs out.</summary>
+    Public Function WaitFor(condition As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
+        Dim until = Now.AddSeconds(seconds)
+        Do Until condition()
+            If Now > until Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return True
+    End Function
 
 End Module
