@@ -1,0 +1,144 @@
+Imports W = fenlaVio.Windows.Form
+
+Public Class WebBoxTests
+
+    ''' <summary>
+    ''' Puts a recording xdg-open first on PATH, runs the action and returns what it was asked to open.
+    ''' </summary>
+    Private Shared Function Opened(act As Action) As String
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "opener" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Dim log = IO.Path.Combine(dir, "log")
+        IO.File.WriteAllText(IO.Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > " & log & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(dir, "xdg-open")).WaitForExit()
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+        Try
+            act()
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Assert.True(WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllText(log) <> "", 5), "nothing was opened")
+        Return IO.File.ReadAllText(log)
+    End Function
+
+    Private Shared Function Warning(act As Action) As String
+        Dim text As String = Nothing
+        Answer("frmMessageBox", Sub(f)
+                                    text = Find(Of Control)(f, "lblMessage").Text
+                                    Ui.Click(f, "btn01")
+                                End Sub, act)
+        Return text
+    End Function
+
+    <Fact>
+    Public Sub UrlBoxChecksTheAddressOnLeavingAndOpensIt()
+        Dim box As New W.UrlBox With {.Width = 258}
+        Dim raised As New List(Of String)
+        AddHandler box.TextChanged, Sub(v) raised.Add(v)
+        Dim inner = CType(Field(box, "m_TextBox"), Control), button = CType(Field(box, "m_Button"), Control)
+        Assert.Equal("Inserire un indirizzo web.", Warning(Sub() Raise(button, "OnClick")))
+
+        box.Text = "www.example.com/pagina"
+        Raise(inner, "OnValidated")
+        Assert.Equal("http://www.example.com/pagina", box.Text)
+        Assert.True(button.Enabled)
+        Assert.Equal({"http://www.example.com/pagina"}, raised)
+        Assert.Equal("http://www.example.com/pagina", Opened(Sub() Raise(button, "OnClick")))
+
+        box.Text = "https://www.example.com"
+        Raise(inner, "OnValidated")
+        Assert.Equal("https://www.example.com", box.Text)
+        box.Text = "localhost"
+        Assert.Equal("Testo inserito non valido.", Warning(Sub() Raise(inner, "OnValidated")))
+        Assert.Equal("http://localhost", box.Text)
+        Assert.False(button.Enabled)
+        Assert.Equal(2, raised.Count)
+    End Sub
+
+    <Fact>
+    Public Sub EmailBoxChecksTheAddressOnLeavingAndWritesToIt()
+        Dim box As New W.EmailBox With {.Width = 258}
+        Dim raised As New List(Of String)
+        AddHandler box.TextChanged, Sub(v) raised.Add(v)
+        Dim inner = CType(Field(box, "m_TextBox"), Control), button = CType(Field(box, "m_Button"), Control)
+        Assert.Equal("Inserire un indirizzo email.", Warning(Sub() Raise(button, "OnClick")))
+
+        box.Text = "mario.rossi@example.it"
+        Raise(inner, "OnValidated")
+        Assert.True(button.Enabled)
+        Assert.Equal({"mario.rossi@example.it"}, raised)
+        Assert.Equal("mailto:mario.rossi@example.it", Opened(Sub() Raise(button, "OnClick")))
+
+        box.Text = "mario.rossi"
+        Assert.Equal("Testo inserito non valido.", Warning(Sub() Raise(inner, "OnValidated")))
+        Assert.False(button.Enabled)
+        Assert.Equal(1, raised.Count)
+    End Sub
+
+    Private Shared Function ChooseFolder(dialog As FolderBrowserDialog, folder As String, show As Action) As String
+        Dim preset As String = Nothing
+        Answer("DialogForm", Sub(d)
+                                 preset = dialog.SelectedPath
+                                 dialog.SelectedPath = folder
+                                 d.Controls.OfType(Of System.Windows.Forms.Button).First(Function(b) b.Text = "OK").PerformClick()
+                             End Sub, show)
+        Return preset
+    End Function
+
+    <Fact>
+    Public Sub SearchDirectoryBoxPutsTheChosenFolderInText()
+        Dim box As New W.SearchDirectoryBox With {.Text = "/tmp"}
+        Dim raised As New List(Of String)
+        AddHandler box.TextChanged, Sub(v) raised.Add(v)
+        Dim dialog = CType(Field(box, "m_FolderBrowserDialog"), FolderBrowserDialog)
+        Dim chosen = IO.Directory.GetCurrentDirectory()
+        Assert.Equal("/tmp", ChooseFolder(dialog, chosen, Sub() Raise(Field(box, "m_Button"), "OnClick")))
+        Assert.Equal(chosen, box.Text)
+        Assert.Equal({chosen}, raised)
+    End Sub
+
+    <Fact>
+    Public Sub SearchDirectoryBoxTextIsEditedWithTheFolderEditorInAPropertyGrid()
+        Dim box As New W.SearchDirectoryBox With {.Text = "/tmp"}
+        Dim prop = System.ComponentModel.TypeDescriptor.GetProperties(box)("Text")
+        Dim editor = CType(prop.GetEditor(GetType(System.Drawing.Design.UITypeEditor)), System.Drawing.Design.UITypeEditor)
+        Assert.IsType(Of fenlaVio.ComponentModel.Editor.FolderEditor)(editor)
+        Assert.Equal(System.Drawing.Design.UITypeEditorEditStyle.Modal, editor.GetEditStyle())
+        Dim result As Object = Nothing
+        Answer("DialogForm", Sub(d)
+                                 Dim tree = d.Controls.OfType(Of TreeView).First()
+                                 d.Controls.OfType(Of System.Windows.Forms.Button).First(Function(b) b.Text = "Cancel").PerformClick()
+                             End Sub, Sub() result = editor.EditValue(Nothing, Nothing, "/tmp"))
+        Assert.Equal("/tmp", result)
+    End Sub
+
+    <Fact>
+    Public Sub GetCharacterCasingListsTheThreeCasings()
+        Dim table = W.Forms.Common.GetCharacterCasing()
+        Assert.Equal({"Normale", "Maiuscolo", "Minuscolo"}, table.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Name"))))
+        Assert.Equal({CharacterCasing.Normal, CharacterCasing.Upper, CharacterCasing.Lower}, table.Rows.Cast(Of DataRow).Select(Function(r) CType(r("Value"), CharacterCasing)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ActiveOnMouseEnterActivatesTheFormUnderTheMouse()
+        ' Activation is seen here among MDI children, since Xvfb runs no window manager.
+        Dim parent As New System.Windows.Forms.Form With {.IsMdiContainer = True, .Size = New Size(800, 600), .StartPosition = FormStartPosition.Manual, .Location = New Point(0, 0)}
+        Dim back As New System.Windows.Forms.Form With {.MdiParent = parent, .StartPosition = FormStartPosition.Manual, .Location = New Point(0, 0), .Size = New Size(300, 300)}
+        Dim front As New System.Windows.Forms.Form With {.MdiParent = parent, .StartPosition = FormStartPosition.Manual, .Location = New Point(400, 0), .Size = New Size(300, 300)}
+        parent.Show() : back.Show() : front.Show() : front.Activate()
+        Application.DoEvents()
+        Try
+            W.Forms.Common.ActiveOnMouseEnter(back)
+            Cursor.Position = front.PointToScreen(New Point(100, 100))
+            Assert.False(WaitFor(Function() parent.ActiveMdiChild Is back, 1.5))
+            Cursor.Position = back.PointToScreen(New Point(100, 100))
+            Assert.True(WaitFor(Function() parent.ActiveMdiChild Is back, 3))
+        Finally
+            ' The check's timer keeps reading the form for as long as the program runs, so the
+            ' form is hidden rather than disposed.
+            parent.Hide()
+        End Try
+    End Sub
+
+End Class
