@@ -42,7 +42,7 @@ Public Class ImageGalleryPreview
     ''' </summary>
     Public Class ImageGalleryItem
 
-        Inherits ListViewItem
+        Inherits System.Windows.Forms.ListViewItem
 
         Public FullName As String
         Public FileName As String
@@ -79,6 +79,16 @@ Public Class ImageGalleryPreview
     Public Event SelectedThumbChanged(ByVal Index As Integer, ByVal ImageFile As FileInfo)
     Public Event ThumbMouseDoubleClick(ByVal Index As Integer, ByVal ImageFile As FileInfo)
 
+#End Region
+
+#Region "Costructor"
+    Public Sub New()
+        InitializeComponent()
+        ' The thumbnail worker is started by ImagePreview or ImageFill.
+        Me.m_threadThumbFill = New Thread(New ThreadStart(AddressOf Thumb_Image_Fill))
+        Me.m_ThumbSize = New Size(100, 100)
+        AddHandler Me.Load, AddressOf ImageGalleryPreview_Load
+    End Sub
 #End Region
 
     ''' <summary>
@@ -220,7 +230,7 @@ Public Class ImageGalleryPreview
             Return Me.m_NumberOnItem
         End Get
         Set(ByVal value As Boolean)
-            Me.m_NumberOnItem = False
+            Me.m_NumberOnItem = value
         End Set
     End Property
 
@@ -484,7 +494,6 @@ Public Class ImageGalleryPreview
                 ' the same file stay in the image list.
                 Dim img As System.Drawing.Image = FromFile(imageItem.Index, imageItem.FullName)
                 AddImageListPhoto(img.GetThumbnailImage(Me.ImageListPhoto.ImageSize.Width, Me.ImageListPhoto.ImageSize.Height, Nothing, IntPtr.Zero))
-                Me.SetImageSize(imageItem.Index, img.Size)
                 img.Dispose()
                 SetlvPhotoImageIndex(imageItem.Index, Me.ImageListPhoto.Images.Count - 1)
             End If

@@ -1,0 +1,232 @@
+Imports W = fenlaVio.Windows.Form
+Imports fenlaVio.Windows.Form.ImageGallery
+
+Public Class ImageTests
+
+    ''' <summary>A white 40x20 picture with a red corner at the top left.</summary>
+    Private Shared Function Picture() As Bitmap
+        Dim bmp As New Bitmap(40, 20)
+        Using g = Graphics.FromImage(bmp)
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Red, 0, 0, 5, 5)
+        End Using
+        Return bmp
+    End Function
+
+    Private Shared Function Folder() As String
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "immagini" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
+    Private Shared Function Red(img As Image) As String
+        Dim bmp = CType(img, Bitmap)
+        Dim corners = {New Point(1, 1), New Point(bmp.Width - 2, 1), New Point(1, bmp.Height - 2), New Point(bmp.Width - 2, bmp.Height - 2)}
+        Return String.Join("", corners.Select(Function(p) If(bmp.GetPixel(p.X, p.Y).R > 200 AndAlso bmp.GetPixel(p.X, p.Y).G < 80, "R", ".")))
+    End Function
+
+    Private Shared Sub Press(f As Form, name As String)
+        Find(Of ToolStrip)(f, "MainToolStrip").Items.Find(name, True).First().PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub EditorZoomsRotatesFlipsResizesAndSaves()
+        Dim dir = Folder()
+        Dim path = IO.Path.Combine(dir, "foto.png")
+        Picture().Save(path, Imaging.ImageFormat.Png)
+        Dim seen As New List(Of String)
+        Dim shown = Function(f As Form)
+                        Dim img = Find(Of PictureBox)(f, "imgPhotoToEdit").Image
+                        Return img.Width & "x" & img.Height & " " & Red(img)
+                    End Function
+        Answer("frmImageEdit",
+            Sub(f)
+                Dim zoom = CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("cmbImageZoom"), ToolStripComboBox)
+                Dim status = Find(Of StatusStrip)(f, "MainStatus").Items("lblSize")
+                seen.Add(f.Text & " " & zoom.Text & " " & status.Text.Trim())
+                zoom.Text = "200 %" : zoom.SelectedIndex = 10
+                seen.Add(shown(f))
+                zoom.SelectedIndex = 11
+                seen.Add(zoom.Text)
+                zoom.SelectedIndex = 9
+                For i = 1 To 4
+                    Press(f, "btnRotate")
+                    seen.Add(shown(f))
+                Next
+                Press(f, "btnFlipHorizontal") : seen.Add(shown(f))
+                Press(f, "btnFlipVertical") : seen.Add(shown(f))
+                Press(f, "btnFlipHorizontal") : seen.Add(shown(f))
+                Press(f, "btnFlipVertical") : seen.Add(shown(f))
+                seen.Add(CStr(Find(Of ToolStrip)(f, "MainToolStrip").Items("btnImageEditProgramPath").Visible))
+
+                Answer("frmImageEditProperties",
+                    Sub(p)
+                        Dim width = Find(Of W.MultiBox)(p, "txtWidth")
+                        seen.Add(width.Value & "x" & Find(Of W.MultiBox)(p, "txtHeight").Value & " " & Find(Of CheckBox)(p, "chkSizeEgual").Checked)
+                        width.Value = "80"
+                        Raise(width, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                        Ui.Click(p, "btnOK")
+                    End Sub, Sub() Press(f, "btnProperties"))
+                seen.Add(shown(f))
+                CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("btnSaveAll"), ToolStripSplitButton).DropDownItems("btnSave").PerformClick()
+                f.Close()
+            End Sub, Sub() W.Image.Dialog.Edit(New IO.FileInfo(path)))
+        Assert.Equal({"foto.png 100 % Dimensione: 40x20", "80x40 R...", "Pagina",
+                      "20x40 ..R.", "40x20 ...R", "20x40 .R..", "40x20 R...",
+                      "40x20 .R..", "40x20 ...R", "40x20 ..R.", "40x20 R...", "False",
+                      "40x20 True", "80x40 R..."}, seen)
+        ' Saved over its own file, which the editor left unlocked, in the format of its extension.
+        Using saved = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(path)))
+            Assert.Equal(New Size(80, 40), saved.Size)
+            Assert.Equal(Imaging.ImageFormat.Png.Guid, saved.RawFormat.Guid)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditorSavesAsANewFileAndGoesOnWithIt()
+        Dim dir = Folder()
+        Dim path = IO.Path.Combine(dir, "foto.png"), copy = IO.Path.Combine(dir, "copia.bmp")
+        Picture().Save(path, Imaging.ImageFormat.Png)
+        Dim program = IO.Path.Combine(dir, "editor.sh")
+        IO.File.WriteAllText(program, "")
+        Dim title As String = Nothing, external As Boolean
+        Answer("frmImageEdit",
+            Sub(f)
+                external = Find(Of ToolStrip)(f, "MainToolStrip").Items("btnImageEditProgramPath").Visible
+                Press(f, "btnRotate")
+                Answer("DialogForm", Sub(d)
+                                         d.Controls.OfType(Of System.Windows.Forms.ComboBox).Where(Function(c) c.GetType() Is GetType(System.Windows.Forms.ComboBox)).Last().Text = copy
+                                         d.Controls.OfType(Of System.Windows.Forms.Button).First(Function(b) b.Text = "Save").PerformClick()
+                                     End Sub, Sub() CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("btnSaveAll"), ToolStripSplitButton).DropDownItems("btnSaveWithName").PerformClick())
+                title = f.Text
+                f.Close()
+            End Sub, Sub() W.Image.Dialog.Edit(New IO.FileInfo(path), program))
+        Assert.True(external)
+        Assert.Equal("copia.bmp", title)
+        Using saved = Image.FromFile(copy)
+            Assert.Equal(New Size(20, 40), saved.Size)
+            Assert.Equal(Imaging.ImageFormat.Bmp.Guid, saved.RawFormat.Guid)
+        End Using
+    End Sub
+
+    Private Shared Function Gallery(dir As String, Optional numbered As Boolean = False, Optional desc As Boolean = False) As ImageGalleryPreview
+        Dim names = {"c.png", "a.jpg", "b.gif", "d.bmp", "e.tif"}
+        For i = 0 To names.Length - 1
+            Dim file = IO.Path.Combine(dir, names(i))
+            Dim format = {Imaging.ImageFormat.Png, Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Gif, Imaging.ImageFormat.Bmp, Imaging.ImageFormat.Tiff}(i)
+            Picture().Save(file, format)
+            IO.File.SetLastWriteTime(file, #1/1/2020#.AddDays(i))
+        Next
+        IO.File.WriteAllText(IO.Path.Combine(dir, "note.txt"), "x")
+        Dim g As New ImageGalleryPreview With {.ImagePath = dir, .NumberOnItem = numbered, .FillDesc = desc}
+        Host(g).Width = 600
+        g.ImageFill()
+        Return g
+    End Function
+
+    Private Shared Function Names(g As ImageGalleryPreview) As String
+        Return String.Join("|", CType(Field(g, "lvPhotoImage"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+    End Function
+
+    <Fact>
+    Public Sub GalleryListsTheFolderImagesByDate()
+        Dim g = Gallery(Folder())
+        Dim selected As New List(Of String)
+        AddHandler g.SelectedThumbChanged, Sub(i, file) selected.Add(i & ":" & file.Name)
+        Assert.Equal("c.png|a.jpg|b.gif|d.bmp|e.tif", Names(g))
+        Assert.Equal(5, g.ItemsCount)
+        Assert.Equal("5 elementi", CType(Field(g, "lblCount"), ToolStripItem).Text)
+        g.ImageIndex = 2
+        Assert.Contains("2:b.gif", selected)
+        Assert.Equal("d.bmp", g.ItemByIndex(3).Name)
+        Assert.Null(g.ItemByIndex(5))
+        g.ParentForm.Dispose()
+
+        Dim numbered = Gallery(Folder(), True, True)
+        Assert.Equal("1: e.tif|2: d.bmp|3: b.gif|4: a.jpg|5: c.png", Names(numbered))
+        numbered.ParentForm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub GalleryLoadsThumbnailsInTheBackgroundAndRestoresThePlaceholders()
+        Dim g = Gallery(Folder())
+        Dim list = CType(Field(g, "lvPhotoImage"), ListView)
+        g.ImagePreview = True
+        Dim thread = CType(Field(g, "m_threadThumbFill"), Threading.Thread)
+        Assert.True(WaitFor(Function() thread.ThreadState = Threading.ThreadState.Stopped))
+        Application.DoEvents()
+        Assert.Equal({1, 2, 3, 4, 5}, list.Items.Cast(Of ListViewItem).Select(Function(i) i.ImageIndex).ToArray())
+        Assert.Equal(g.ImageSize, list.LargeImageList.ImageSize)
+        g.ImageIndex = 1
+        Assert.Equal("Dim.: 40x20", CType(Field(g, "lblImageSize"), ToolStripItem).Text)
+        g.ImagePreview = False
+        Assert.Equal({0, 0, 0, 0, 0}, list.Items.Cast(Of ListViewItem).Select(Function(i) i.ImageIndex).ToArray())
+        Assert.Equal(1, list.LargeImageList.Images.Count)
+        g.ParentForm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub GalleryRenamesDeletesRemovesAndUpdatesTheSelectedImage()
+        Dim dir = Folder()
+        Dim g = Gallery(dir, True)
+        g.ImageIndex = 1
+        Answer("Form", Sub(f)
+                           f.Controls.OfType(Of System.Windows.Forms.TextBox).Single().Text = "nuovo.jpg"
+                           f.Controls.OfType(Of System.Windows.Forms.Button).First(Function(b) b.Text = "OK").PerformClick()
+                       End Sub, Sub() g.ImageRename())
+        Assert.True(IO.File.Exists(IO.Path.Combine(dir, "nuovo.jpg")))
+        Assert.Equal("1: c.png|2: nuovo.jpg|3: b.gif|4: d.bmp|5: e.tif", Names(g))
+
+        Dim asked As String = Nothing
+        Dim confirm = Sub(button As String)
+                          Answer("frmMessageBox", Sub(f)
+                                                      asked = Find(Of Control)(f, "lblMessage").Text
+                                                      Ui.Click(f, button)
+                                                  End Sub, Sub() g.ImageDelete())
+                      End Sub
+        confirm("btn02")
+        Assert.Contains("nuovo.jpg", asked)
+        Assert.True(IO.File.Exists(IO.Path.Combine(dir, "nuovo.jpg")))
+        confirm("btn01")
+        Assert.False(IO.File.Exists(IO.Path.Combine(dir, "nuovo.jpg")))
+        Assert.Equal("1: c.png|3: b.gif|4: d.bmp|5: e.tif", Names(g))
+
+        g.ImageIndex = 0
+        g.ImageRemove()
+        Assert.True(IO.File.Exists(IO.Path.Combine(dir, "c.png")))
+        Assert.Equal("3 elementi", CType(Field(g, "lblCount"), ToolStripItem).Text)
+
+        g.ImageIndex = 0
+        Dim list = CType(Field(g, "lvPhotoImage"), ListView)
+        CType(Field(g, "btnUpdate"), ToolStripItem).PerformClick()
+        Assert.Equal(list.LargeImageList.Images.Count - 1, list.Items(0).ImageIndex)
+        Assert.Equal(New Size(40, 20), CType(list.Items(0), ImageGalleryPreview.ImageGalleryItem).ImageSize)
+        g.ParentForm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub GalleryMovesTheSelectedImageAndSavesTheOrderAsPrefixes()
+        Dim dir = Folder()
+        Dim g = Gallery(dir)
+        g.ImageIndex = 2
+        g.MoveSelectedImage(ImageGalleryPreview.MoveDirection.UP)
+        Assert.Equal("c.png|b.gif|a.jpg|d.bmp|e.tif", Names(g))
+        Assert.Equal(1, g.ImageIndex)
+        g.MoveSelectedImage(ImageGalleryPreview.MoveDirection.LAST)
+        Assert.Equal("c.png|e.tif|a.jpg|d.bmp|b.gif", Names(g))
+        g.MoveSelectedImage(ImageGalleryPreview.MoveDirection.FIRST)
+        Assert.Equal("b.gif|e.tif|a.jpg|d.bmp|c.png", Names(g))
+        g.MoveSelectedImage(ImageGalleryPreview.MoveDirection.DOWN)
+        Assert.Equal("e.tif|b.gif|a.jpg|d.bmp|c.png", Names(g))
+
+        g.SaveOrder()
+        Dim files = Function() IO.Directory.GetFiles(dir).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(n) n).ToArray()
+        Assert.Equal({"001_c.png", "002_d.bmp", "003_a.jpg", "004_b.gif", "005_e.tif", "note.txt"}, files())
+        g.ImageFill()
+        g.SaveOrder(True)
+        Assert.Equal({"001_c.png", "002_d.bmp", "003_a.jpg", "004_b.gif", "005_e.tif", "note.txt"}.Length, files().Length)
+        Assert.All(files().Take(5), Sub(n) Assert.Matches("^00[1-5]_[a-e]\.", n))
+        g.ParentForm.Dispose()
+    End Sub
+
+End Class
