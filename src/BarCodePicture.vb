@@ -158,6 +158,54 @@ Partial Public Class BarCodePicture
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Draws Code in Code 39 into the control's size: the header above the bars, the code below
+    ''' them, inside the margins and placed by Align. Each character is nine elements, bars and
+    ''' spaces in turn from a bar, 1 wide (three narrow) and 0 narrow, with a narrow space
+    ''' between characters; Weight is the narrow width. A character outside the alphabet draws
+    ''' a warning in place of the bars.
+    ''' </summary>
+    Private Sub DrawGraphic(ByVal g As Graphics)
+        Dim area As New Rectangle(m_MarginStyle.Left, m_MarginStyle.Top, Me.Width - m_MarginStyle.Left - m_MarginStyle.Right, Me.Height - m_MarginStyle.Top - m_MarginStyle.Bottom)
+        Dim format As New StringFormat With {.Alignment = m_Align}
+        g.FillRectangle(New SolidBrush(Me.BackColor), 0, 0, Me.Width, Me.Height)
+        If m_HeaderStyle.Visible Then
+            Dim h As Integer = CInt(Math.Ceiling(g.MeasureString(m_HeaderStyle.Text, m_HeaderStyle.Font).Height))
+            g.DrawString(m_HeaderStyle.Text, m_HeaderStyle.Font, New SolidBrush(m_HeaderStyle.Color), New RectangleF(area.Left, area.Top, area.Width, h), format)
+            area.Y += h : area.Height -= h
+        End If
+        If m_FooterStyle.Visible Then
+            Dim h As Integer = CInt(Math.Ceiling(g.MeasureString(m_Code, m_FooterStyle.Font).Height))
+            area.Height -= h
+            g.DrawString(m_Code, m_FooterStyle.Font, New SolidBrush(m_FooterStyle.Color), New RectangleF(area.Left, area.Bottom, area.Width, h), format)
+        End If
+
+        Dim text As String = "*" & m_Code.ToUpper() & "*"
+        For Each c As Char In m_Code.ToUpper()
+            If c = "*"c OrElse alphabet39.IndexOf(c) < 0 Then
+                g.DrawString("Carattere non valido: " & c, Me.Font, Brushes.Red, area, format)
+                Exit Sub
+            End If
+        Next
+        ' A character takes 6 narrow and 3 wide elements plus the narrow space after it.
+        Dim units As Integer = text.Length * 16 - 1
+        Dim narrow As Integer = Math.Max(1, Math.Min(CInt(m_Weight), area.Width \ units))
+        Dim x As Integer = area.Left
+        If m_Align = StringAlignment.Center Then x += (area.Width - units * narrow) \ 2
+        If m_Align = StringAlignment.Far Then x += area.Width - units * narrow
+        Dim bar As New SolidBrush(Me.ForeColor)
+        For Each c As Char In text
+            Dim pattern As String = coded39Char(alphabet39.IndexOf(c))
+            For i As Integer = 0 To 8
+                Dim w As Integer = If(pattern(i) = "1"c, 3 * narrow, narrow)
+                If i Mod 2 = 0 Then g.FillRectangle(bar, x, area.Top, w, area.Height)
+                x += w
+            Next
+            x += narrow
+        Next
+    End Sub
+
+
     Private Sub m_PrtDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrtDocument.PrintPage
         ' Only one page is printed, because HasMorePages is left false. Screen, printer and file
         ' all go through DrawGraphic, so they match.

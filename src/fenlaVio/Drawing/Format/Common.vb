@@ -16,4 +16,11 @@ Public Enum Numeric
     [Double]
 End Enum
 
+''' <summary>How thick a drawn line is: its width in pixels.</summary>
+Public Enum Weight
+    Thin = 1
+    Normal = 2
+    Thick = 3
+End Enum
+
 End Namespace
