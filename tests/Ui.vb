@@ -100,4 +100,24 @@ Public Module Ui
         Return True
     End Function
 
+    ''' <summary>
+    ''' Puts a recording xdg-open first on PATH, runs the action and returns what it was asked to open.
+    ''' </summary>
+    Public Function Opened(act As Action) As String
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "opener" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Dim log = IO.Path.Combine(dir, "log")
+        IO.File.WriteAllText(IO.Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > " & log & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(dir, "xdg-open")).WaitForExit()
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+        Try
+            act()
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Assert.True(WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllText(log) <> "", 5), "nothing was opened")
+        Return IO.File.ReadAllText(log)
+    End Function
+
 End Module

@@ -25,10 +25,10 @@ Friend Class frmLicense
         ' With no Title, the caption uses the assembly title, or the assembly file name if that is
         ' empty.
         If Title = String.Empty Then
-            If My.Application.Info.Title <> "" Then
-                t = My.Application.Info.Title
+            If Form.My.Application.Info.Title <> "" Then
+                t = Form.My.Application.Info.Title
             Else
-                t = System.IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
+                t = System.IO.Path.GetFileNameWithoutExtension(Form.My.Application.Info.AssemblyName)
             End If
             t = "Attivazione di " & t
         Else

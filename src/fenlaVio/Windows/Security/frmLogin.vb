@@ -50,7 +50,7 @@ Friend Class frmLogin
         cmbUsername.ValueMember = dt.IDColumn.Caption
         cmbUsername.DataSource = dt
 
-        lblVersion.Text = String.Format("Ver. {0}", My.Application.Info.Version.ToString())
+        lblVersion.Text = String.Format("Ver. {0}", Form.My.Application.Info.Version.ToString())
 
         ' Preselects the last signed-in user by matching the ID as a string.
         ControlUtility.ComboBox.FindByValue(cmbUsername, CStr(lastIdUserLogin))
