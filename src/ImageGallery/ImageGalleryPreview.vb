@@ -556,7 +556,7 @@ Public Class ImageGalleryPreview
                     bm = FromFile(ItemIndex, LVItem.FullName)
                     If Not IsNothing(bm) Then
                         AddImageListPhoto(bm)
-                        bm.Dispose()
+                        ' Not disposed: Mono's image list keeps the bitmap itself until it draws.
                         ' The thumbnail was just appended, so its index is the last one in the
                         ' image list.
                         SetlvPhotoImageIndex(ItemIndex, Me.ImageListPhoto.Images.Count - 1)
