@@ -228,7 +228,7 @@ Namespace Forms.Menu
             End Set
         End Property
 
-        Public Function tvMenuNodesFind(ByVal key As String, ByVal searchAllChildren As Boolean) As TreeNode()
+        Public Function tvMenuNodesFind(ByVal key As String, ByVal searchAllChildren As Boolean) As System.Windows.Forms.TreeNode()
             ' Nodes are matched by their Name (key). searchAllChildren also searches descendants.
             Return m_frmControlPanel.tvMenu.Nodes.Find(key, searchAllChildren)
         End Function
