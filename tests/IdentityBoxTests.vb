@@ -3,15 +3,6 @@ Imports fenlaVio.Common.Controls
 
 Public Class IdentityBoxTests
 
-    Private Shared Function Said(act As Action) As String
-        Dim text As String = Nothing
-        Answer("frmMessageBox", Sub(f)
-                                    text = Find(Of Control)(f, "lblMessage").Text
-                                    Ui.Click(f, "btn01")
-                                End Sub, act)
-        Return text
-    End Function
-
     <Fact>
     Public Sub CheckPIVAWantsElevenDigitsWithTheirCheckDigit()
         Assert.True(IvaBox.Utility.CheckPIVA("01234567897"))
@@ -42,13 +33,13 @@ Public Class IdentityBoxTests
     Public Sub IvaBoxChecksOnLeavingAndOnItsButton()
         Dim box As New W.IvaBox
         Dim inner = CType(Field(box, "m_TextBox"), Control), button = Field(box, "m_Button")
-        Assert.Equal("Inserire una partita IVA.", Said(Sub() Raise(button, "OnClick")))
+        Assert.Equal("Inserire una partita IVA.", Said("btn01", Sub() Raise(button, "OnClick")))
         box.Text = "01234567890"
-        Assert.Equal("Testo inserito non valido.", Said(Sub() Raise(inner, "OnValidated")))
-        Assert.Equal("Testo inserito non corretto.", Said(Sub() Raise(button, "OnClick")))
+        Assert.Equal("Testo inserito non valido.", Said("btn01", Sub() Raise(inner, "OnValidated")))
+        Assert.Equal("Testo inserito non corretto.", Said("btn01", Sub() Raise(button, "OnClick")))
         box.Text = "01234567897"
         Raise(inner, "OnValidated")
-        Assert.Equal("Testo inserito corretto.", Said(Sub() Raise(button, "OnClick")))
+        Assert.Equal("Testo inserito corretto.", Said("btn01", Sub() Raise(button, "OnClick")))
     End Sub
 
     <Fact>
@@ -61,7 +52,7 @@ Public Class IdentityBoxTests
         box.Text = "rssmra85t10a562s"
         Assert.Equal("RSSMRA85T10A562S", box.Text)
         Assert.True(button.Enabled)
-        Assert.Equal("Testo inserito non valido.", Said(Sub() box.Text = "01234567890"))
+        Assert.Equal("Testo inserito non valido.", Said("btn01", Sub() box.Text = "01234567890"))
         Assert.False(button.Enabled)
         box.Text = "01234567897"
         Assert.True(button.Enabled)

@@ -31,15 +31,6 @@ Public Class MenuTests
         Return String.Join(",", windows) & "|" & String.Join(",", strip)
     End Function
 
-    Private Shared Function Said(button As String, act As Action) As String
-        Dim text As String = Nothing
-        Answer("frmMessageBox", Sub(f)
-                                    text = Find(Of Control)(f, "lblMessage").Text
-                                    Ui.Click(f, button)
-                                End Sub, act)
-        Return text
-    End Function
-
     <Fact>
     Public Sub TheHostFillsTheTreeAndToolbarAndNodesReachIt()
         Dim b = Bar()

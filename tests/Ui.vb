@@ -120,4 +120,14 @@ Public Module Ui
         Return IO.File.ReadAllText(log)
     End Function
 
+    ''' <summary>Answers the message box that act opens with button, and returns its message.</summary>
+    Public Function Said(button As String, act As Action) As String
+        Dim text As String = Nothing
+        Answer("frmMessageBox", Sub(f)
+                                    text = Find(Of Control)(f, "lblMessage").Text
+                                    Ui.Click(f, button)
+                                End Sub, act)
+        Return text
+    End Function
+
 End Module

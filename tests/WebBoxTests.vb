@@ -2,22 +2,13 @@ Imports W = fenlaVio.Windows.Form
 
 Public Class WebBoxTests
 
-    Private Shared Function Warning(act As Action) As String
-        Dim text As String = Nothing
-        Answer("frmMessageBox", Sub(f)
-                                    text = Find(Of Control)(f, "lblMessage").Text
-                                    Ui.Click(f, "btn01")
-                                End Sub, act)
-        Return text
-    End Function
-
     <Fact>
     Public Sub UrlBoxChecksTheAddressOnLeavingAndOpensIt()
         Dim box As New W.UrlBox With {.Width = 258}
         Dim raised As New List(Of String)
         AddHandler box.TextChanged, Sub(v) raised.Add(v)
         Dim inner = CType(Field(box, "m_TextBox"), Control), button = CType(Field(box, "m_Button"), Control)
-        Assert.Equal("Inserire un indirizzo web.", Warning(Sub() Raise(button, "OnClick")))
+        Assert.Equal("Inserire un indirizzo web.", Said("btn01", Sub() Raise(button, "OnClick")))
 
         box.Text = "www.example.com/pagina"
         Raise(inner, "OnValidated")
@@ -30,7 +21,7 @@ Public Class WebBoxTests
         Raise(inner, "OnValidated")
         Assert.Equal("https://www.example.com", box.Text)
         box.Text = "localhost"
-        Assert.Equal("Testo inserito non valido.", Warning(Sub() Raise(inner, "OnValidated")))
+        Assert.Equal("Testo inserito non valido.", Said("btn01", Sub() Raise(inner, "OnValidated")))
         Assert.Equal("http://localhost", box.Text)
         Assert.False(button.Enabled)
         Assert.Equal(2, raised.Count)
@@ -42,7 +33,7 @@ Public Class WebBoxTests
         Dim raised As New List(Of String)
         AddHandler box.TextChanged, Sub(v) raised.Add(v)
         Dim inner = CType(Field(box, "m_TextBox"), Control), button = CType(Field(box, "m_Button"), Control)
-        Assert.Equal("Inserire un indirizzo email.", Warning(Sub() Raise(button, "OnClick")))
+        Assert.Equal("Inserire un indirizzo email.", Said("btn01", Sub() Raise(button, "OnClick")))
 
         box.Text = "mario.rossi@example.it"
         Raise(inner, "OnValidated")
@@ -51,7 +42,7 @@ Public Class WebBoxTests
         Assert.Equal("mailto:mario.rossi@example.it", Opened(Sub() Raise(button, "OnClick")))
 
         box.Text = "mario.rossi"
-        Assert.Equal("Testo inserito non valido.", Warning(Sub() Raise(inner, "OnValidated")))
+        Assert.Equal("Testo inserito non valido.", Said("btn01", Sub() Raise(inner, "OnValidated")))
         Assert.False(button.Enabled)
         Assert.Equal(1, raised.Count)
     End Sub
