@@ -3,9 +3,12 @@ Imports fenlaVio.Windows.Form.Forms.Menu
 
 Public Class MenuTests
 
-    ''' <summary>A shown menu bar. Its mouse-over timers run for the program's life, so tests hide it at the end.</summary>
+    ''' <summary>
+    ''' A shown menu bar that neither closes its panel nor tiles on OpenForm. Its mouse-over timers
+    ''' run for the program's life, so tests hide it at the end.
+    ''' </summary>
     Private Shared Function Bar() As frmMenuBar
-        Dim b As New frmMenuBar
+        Dim b As New frmMenuBar With {.chkMenuCloseOnSelected = False, .chkMenuTileOnSelected = False}
         b.Show()
         Application.DoEvents()
         Return b
@@ -72,8 +75,6 @@ Public Class MenuTests
     <Fact>
     Public Sub OpenFormAddsAChildWithItsButtonsAndAsksBeforeADuplicate()
         Dim b = Bar()
-        b.chkMenuCloseOnSelected = False
-        b.chkMenuTileOnSelected = False
         Dim first As New System.Windows.Forms.Form With {.Text = "Clienti"}
         b.OpenForm(first)
         Assert.True(first.Visible)
@@ -110,8 +111,6 @@ Public Class MenuTests
     <Fact>
     Public Sub TheWindowCommandsArrangeTheChildren()
         Dim b = Bar()
-        b.chkMenuCloseOnSelected = False
-        b.chkMenuTileOnSelected = False
         Dim one As New System.Windows.Forms.Form With {.Text = "Uno"}, two As New System.Windows.Forms.Form With {.Text = "Due"}
         b.OpenForm(one)
         b.OpenForm(two)
@@ -137,8 +136,6 @@ Public Class MenuTests
     <Fact>
     Public Sub ApplicationsShowTheHelpPanelAndTheAssistantFollowsTheBar()
         Dim b = Bar()
-        b.chkMenuCloseOnSelected = False
-        b.chkMenuTileOnSelected = False
         Dim child As New System.Windows.Forms.Form With {.Text = "Uno"}
         b.OpenForm(child)
         Dim hidden = 0

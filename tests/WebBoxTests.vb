@@ -78,7 +78,6 @@ Public Class WebBoxTests
         Assert.Equal(System.Drawing.Design.UITypeEditorEditStyle.Modal, editor.GetEditStyle())
         Dim result As Object = Nothing
         Answer("DialogForm", Sub(d)
-                                 Dim tree = d.Controls.OfType(Of TreeView).First()
                                  d.Controls.OfType(Of System.Windows.Forms.Button).First(Function(b) b.Text = "Cancel").PerformClick()
                              End Sub, Sub() result = editor.EditValue(Nothing, Nothing, "/tmp"))
         Assert.Equal("/tmp", result)
