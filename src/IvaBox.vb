@@ -131,10 +131,13 @@ Public Class IvaBox
         If m_TextBox.Text <> String.Empty Then
             If Not Utility.CheckPIVA(m_TextBox.Text) Then
                 MessageBox.Dialog.Show("Testo inserito non valido.", "Verifica...", MessageBoxButtons.OK, MessageBox.Dialog.Icon.Warning)
+            Else
+                RaiseEvent TextChanged(m_TextBox.Text)
             End If
         Else
             ' Only empty text re-enables the button here.
             m_Button.Enabled = True
+            RaiseEvent TextChanged(m_TextBox.Text)
         End If
     End Sub
 

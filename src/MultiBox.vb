@@ -442,9 +442,10 @@ Public Class MultiBox
         End If
 
         If (m_Format = Drawing.Format.Common.Value.Money) Or (m_Format = Drawing.Format.Common.Value.Number) Then
-            ' Money with Double format turns "." into ",", so "12.5" becomes "12,5" before
-            ' formatting.
-            If m_Format = Drawing.Format.Common.Value.Money And (m_NumericFormat = Drawing.Format.Common.Numeric.Double) Then n = Replace(n, ".", ",")
+            ' Money with Double format takes "." as the culture's decimal separator when the text
+            ' holds none yet, so "12.5" becomes "12,5" under it-IT, while "1.234,50" stays.
+            Dim separator As String = System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator
+            If m_Format = Drawing.Format.Common.Value.Money And (m_NumericFormat = Drawing.Format.Common.Numeric.Double) AndAlso InStr(n, separator) = 0 Then n = Replace(n, ".", separator)
 
             ' Tests the raw text, not n, so an empty or non-numeric entry falls back to
             ' ValueOnError.

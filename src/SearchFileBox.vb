@@ -68,6 +68,10 @@ Public Class SearchFileBox
         End With
     End Sub
 
+    Private Sub m_TextBox_TextChanged(sender As Object, e As EventArgs) Handles m_TextBox.TextChanged
+        RaiseEvent TextChanged(m_TextBox.Text)
+    End Sub
+
     Private Sub Control_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Render()
     End Sub

@@ -113,6 +113,29 @@ Public Class BoxTests
     End Sub
 
     <Fact>
+    Public Sub AddressBoxRaisesTextChangedWhenTheDialogFillsIt()
+        Dim box As New W.AddressBox.AddressBox With {.Item = New W.AddressBox.Item("Via Roma", "5", "20100", "Milano", "Italia", "MI")}
+        Dim raised As String = Nothing
+        AddHandler box.TextChanged, Sub(v) raised = v
+        Answer("frmAddressBox", Sub(d)
+                                    Find(Of Control)(d, "txtCity").Text = "Monza"
+                                    Ui.Click(d, "btnOK")
+                                End Sub, Sub() CType(Field(box, "m_Button"), System.Windows.Forms.Button).PerformClick())
+        Assert.Equal("Via Roma n. 5 20100 Monza MI Italia", raised)
+    End Sub
+
+    <Fact>
+    Public Sub SearchBoxesRaiseTextChangedWithTheirText()
+        Dim search As New W.SearchBox, file As New W.SearchFileBox
+        Dim raised As New List(Of String)
+        AddHandler search.TextChanged, Sub(v) raised.Add(v)
+        AddHandler file.TextChanged, Sub(v) raised.Add(v)
+        CType(Field(search, "m_TextBox"), Control).Text = "ros"
+        file.Text = "/tmp/foto.png"
+        Assert.Equal({"ros", "/tmp/foto.png"}, raised)
+    End Sub
+
+    <Fact>
     Public Sub SearchBoxSearchesThenNavigatesTheCollection()
         ' The counter label has a FixedSingle border painted through user32, which Mono lacks,
         ' so it is kept hidden and never painted.

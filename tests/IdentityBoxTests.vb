@@ -43,6 +43,38 @@ Public Class IdentityBoxTests
     End Sub
 
     <Fact>
+    Public Sub IvaBoxRaisesTextChangedWhenLeftValidOrEmpty()
+        Dim box As New W.IvaBox
+        Dim inner = Field(box, "m_TextBox")
+        Dim raised As New List(Of String)
+        AddHandler box.TextChanged, Sub(v) raised.Add(v)
+        box.Text = "01234567890"
+        Said("btn01", Sub() Raise(inner, "OnValidated"))
+        box.Text = "01234567897"
+        Raise(inner, "OnValidated")
+        box.Text = ""
+        Raise(inner, "OnValidated")
+        Assert.Equal({"01234567897", ""}, raised)
+    End Sub
+
+    <Fact>
+    Public Sub FiscalCodeBoxGivesNoWarningWhileAValidCodeIsTyped()
+        Dim box As New W.FiscalCodeBox.FiscalCodeBox
+        Dim inner = CType(Field(box, "m_TextBox"), Control)
+        Dim warned = False
+        Answer("frmMessageBox", Sub(f)
+                                    warned = True
+                                    Ui.Click(f, "btn01")
+                                End Sub, Sub()
+                                             For Each c In "RSSMRA85T10A562S"
+                                                 inner.Text &= c
+                                             Next
+                                         End Sub)
+        Assert.False(warned)
+        Assert.True(CType(Field(box, "m_Button"), Control).Enabled)
+    End Sub
+
+    <Fact>
     Public Sub FiscalCodeBoxChecksWhatIsTypedAndComputesTheCodeInItsDialog()
         Dim cities As New FiscalCodeBox.FiscalCodeBoxData.CityCodeDataTable
         cities.Rows.Add("F205", "Milano")
@@ -52,9 +84,11 @@ Public Class IdentityBoxTests
         box.Text = "rssmra85t10a562s"
         Assert.Equal("RSSMRA85T10A562S", box.Text)
         Assert.True(button.Enabled)
-        Assert.Equal("Testo inserito non valido.", Said("btn01", Sub() box.Text = "01234567890"))
+        box.Text = "01234567890"
+        Assert.Equal("Testo inserito non valido.", Said("btn01", Sub() Raise(Field(box, "m_TextBox"), "OnValidated")))
         Assert.False(button.Enabled)
         box.Text = "01234567897"
+        Raise(Field(box, "m_TextBox"), "OnValidated")
         Assert.True(button.Enabled)
 
         box.Item = New W.FiscalCodeBox.Item("Bianchi", "Anna", #3/5/1990#, "F"c, "H501")

@@ -59,6 +59,24 @@ Public Class MultiBoxTests
     End Sub
 
     <Fact>
+    Public Sub MoneyLeftTwiceKeepsItsValueUnderAnyCulture()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            For Each expected In {"it-IT 1.234,50", "en-US 1,234.50"}
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(expected.Split(" "c)(0))
+                Dim box As New W.MultiBox With {.Format = Value.Money, .NumDigitAfterDecimal = 2}
+                Dim inner = Field(box, "m_TextBox")
+                inner.Text = "1234.5"
+                Raise(inner, "OnValidated")
+                Raise(inner, "OnValidated")
+                Assert.Equal(expected.Split(" "c)(1), box.Value)
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ListValueShowsThePlaceholderAndSelectsByValueThenText()
         Dim box As New W.MultiBox With {.Format = Value.ListValue}
         box.ListValue.Add(New System.Web.UI.WebControls.ListItem("Milano", "MI"))

@@ -110,6 +110,10 @@ Partial Public Class AddressBox
         Me.m_Item.Name = Me.m_TextBox.Text
     End Sub
 
+    Private Sub m_TextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_TextBox.TextChanged
+        RaiseEvent TextChanged(Me.m_TextBox.Text)
+    End Sub
+
     Private Sub Control_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Me.Render()
     End Sub

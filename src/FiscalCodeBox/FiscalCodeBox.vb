@@ -109,9 +109,9 @@ Public Class FiscalCodeBox
         End If
     End Sub
     Private Sub m_TextBox_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles m_TextBox.TextChanged
-        ' Runs the full check on every keystroke, so an entry passing through 11 characters on its
-        ' way to 16 is checked as a VAT number.
-        m_TextBox_Validated(Nothing, Nothing)
+        ' Only a whole codice fiscale is checked while it comes in (typed, pasted or generated); a
+        ' shorter entry, such as a partita IVA, is checked when the box is left.
+        If m_TextBox.Text.Length = 16 Then m_TextBox_Validated(Nothing, Nothing)
     End Sub
     Private Sub m_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles m_Button.Click
         Dim f As New frmFiscalCodeBox(m_Item, m_DT)
