@@ -105,7 +105,9 @@ Public Class TabControl
 #Region " btnNavigation "
 
     Private Sub m_btnNavigation_Click(ByVal sender As Object, ByVal e As EventArgs) Handles m_btnNavigation.Click
-        ' Opens the page list directly below the navigation button.
+        ' Rebuilds the page list, so it ticks the page selected now, and opens it directly below
+        ' the navigation button.
+        Navigation()
         m_TabContextMenu.Show(m_btnNavigation, 0, m_btnNavigation.Height)
         m_TabContextMenu.Focus()
     End Sub

@@ -54,12 +54,10 @@ Public Class TextBox
             Return MyBase.ForeColor
         End Get
         Set(ByVal value As System.Drawing.Color)
-            ' While the placeholder shows, the value is kept as the colour to restore. Code
-            ' applying the placeholder colour clears m_IsEmpty first so it is not kept.
+            ' The value is kept as the colour to restore. Code applying the placeholder colour sets
+            ' MyBase.ForeColor, so it is not kept.
             MyBase.ForeColor() = value
-            If m_IsEmpty Then
-                m_ForeColor = value
-            End If
+            m_ForeColor = value
         End Set
     End Property
 
@@ -128,8 +126,7 @@ Public Class TextBox
                 ' TextChanged first resets the flag and colour. The placeholder colour is then
                 ' applied without being stored as the normal one.
                 Text = m_TextOnEmpty
-                m_IsEmpty = False
-                ForeColor = m_ForeColorOnEmpty
+                MyBase.ForeColor = m_ForeColorOnEmpty
                 m_IsEmpty = True
             Else
                 m_IsEmpty = False

@@ -53,6 +53,15 @@ Public Class AssistantTests
     End Sub
 
     <Fact>
+    Public Sub ClearingTheListCountsItAgain()
+        Dim a As New Assistant
+        a.Add_Notify("Primo")
+        a.Add_Notify("Secondo")
+        Answer("frmMessageBox", Sub(f) Ui.Click(f, "btn01"), Sub() Menu(a, "btnClear").PerformClick())
+        Assert.Equal("Notifiche: 0", Menu(a, "lblItemCount").Text)
+    End Sub
+
+    <Fact>
     Public Sub OptionsSetTheVoiceAndTheVolume()
         Dim a As New Assistant With {.Volume = 40}
         Dim voices As String = Nothing, volumes As New List(Of Integer), changed As New List(Of String)

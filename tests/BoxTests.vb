@@ -28,6 +28,25 @@ Public Class BoxTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TextBoxRestoresTheHostsForeColorAfterItsPlaceholder()
+        Dim other As New System.Windows.Forms.TextBox
+        Dim box As New W.TextBox With {.ForeColor = Color.Blue, .TextOnEmpty = "Cerca...", .ForeColorOnEmpty = Color.Gray}
+        Dim f = Host(other, box)
+        Try
+            box.Focus()
+            Assert.Equal(Color.Blue, box.ForeColor)
+            other.Focus()
+            Assert.Equal(Color.Gray, box.ForeColor)
+            box.Focus()
+            box.Text = "Rossi"
+            other.Focus()
+            Assert.Equal(Color.Blue, box.ForeColor)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
     Public Shared Iterator Function FocusBoxes() As IEnumerable(Of Object())
         Yield {New W.MaskedTextBox}
         Yield {New W.NumericUpDown}

@@ -42,6 +42,20 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub MultiChooseDialogShownAgainReturnsABlankButtonOnCancel()
+        Dim d As New W.MultiChooseDialog.Dialog("Titolo", "Scegli")
+        d.AddItem("Primo", "Il primo")
+        Answer("frmMultiChooseDialog", Sub(f)
+                                           Dim ts = Find(Of ToolStrip)(f, "ts")
+                                           Raise(ts, "OnItemClicked", New ToolStripItemClickedEventArgs(ts.Items(0)))
+                                       End Sub, Function() d.Show())
+        d.Clear()
+        d.AddItem("Secondo", "Il secondo")
+        Dim chosen = Answer("frmMultiChooseDialog", Sub(f) Ui.Click(f, "btnCancel"), Function() d.Show())
+        Assert.True(String.IsNullOrEmpty(chosen.Text))
+    End Sub
+
+    <Fact>
     Public Sub ProgressDialogAdvancesNeverPastCountAndRestarts()
         Dim d As New W.ProgressDialog.Dialog("Cancellazione", 2, W.ProgressDialog.Dialog.ProgressDialogType.Delete)
         d.Show()

@@ -4,8 +4,7 @@ Imports fenlaVio.Windows.Form.Forms.Menu
 Public Class MenuTests
 
     ''' <summary>
-    ''' A shown menu bar that neither closes its panel nor tiles on OpenForm. Its mouse-over timers
-    ''' run for the program's life, so tests hide it at the end.
+    ''' A shown menu bar that neither closes its panel nor tiles on OpenForm.
     ''' </summary>
     Private Shared Function Bar() As frmMenuBar
         Dim b As New frmMenuBar With {.chkMenuCloseOnSelected = False, .chkMenuTileOnSelected = False}
@@ -16,8 +15,9 @@ Public Class MenuTests
 
     Private Shared Sub Done(b As frmMenuBar)
         b.CloaseAllWindows()
-        For Each f In b.OwnedForms : f.Hide() : Next
-        b.Hide()
+        ' Mono leaves the owned forms when their owner is disposed.
+        For Each f In b.OwnedForms : f.Dispose() : Next
+        b.Dispose()
     End Sub
 
     Private Shared Function Panel(b As frmMenuBar) As System.Windows.Forms.Form

@@ -53,6 +53,42 @@ Public Class PanelTests
     End Function
 
     <Fact>
+    Public Sub TabControlPageListTicksThePageChosenOnTheStrip()
+        Dim tabs As New W.TabControl With {.Width = 300, .Height = 200}
+        Dim f = Host(tabs)
+        Try
+            tabs.TabPageAdd(New TabPage("Due"))
+            CType(Field(tabs, "m_TabControl"), System.Windows.Forms.TabControl).SelectedIndex = 1
+            Raise(Field(tabs, "m_btnNavigation"), "OnClick")
+            Assert.Equal("TabPage1|*Due", Menu(tabs))
+        Finally
+            CType(Field(tabs, "m_TabContextMenu"), ContextMenuStrip).Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DoubleProgressBarDrawsTheShareAboveMin()
+        Dim bar As New W.DoubleProgressBar.DoubleProgressBar With {.Width = 204, .Height = 24, .BackColor = Color.White}
+        bar.TextStyle.Caption = ""
+        For Each style In {bar.BarTopStyle, bar.BarBottomStyle}
+            style.Gradient = False : style.Color = Color.Blue
+            style.Max = 200 : style.Min = 100 : style.Value = 150
+        Next
+        Dim f = Host(bar)
+        Try
+            ' Half of 200 pixels from x 3, in both bars.
+            Dim bmp = Paint(bar)
+            Assert.Equal(Color.Blue.ToArgb(), bmp.GetPixel(95, 5).ToArgb())
+            Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(110, 5).ToArgb())
+            Assert.Equal(Color.Blue.ToArgb(), bmp.GetPixel(95, 18).ToArgb())
+            Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(110, 18).ToArgb())
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DoubleProgressBarPaintsCaptionAndTwoSegmentedBars()
         Dim bar As New W.DoubleProgressBar.DoubleProgressBar With {.Width = 204, .Height = 24, .BackColor = Color.White}
         bar.BarTopStyle.Gradient = False : bar.BarBottomStyle.Gradient = False

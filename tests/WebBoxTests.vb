@@ -90,25 +90,58 @@ Public Class WebBoxTests
         Assert.Equal({CharacterCasing.Normal, CharacterCasing.Upper, CharacterCasing.Lower}, table.Rows.Cast(Of DataRow).Select(Function(r) CType(r("Value"), CharacterCasing)).ToArray())
     End Sub
 
-    <Fact>
-    Public Sub ActiveOnMouseEnterActivatesTheFormUnderTheMouse()
-        ' Activation is seen here among MDI children, since Xvfb runs no window manager.
+    ''' <summary>
+    ''' An MDI parent with a watched child at the left and an active one at the right: activation
+    ''' is seen here among MDI children, since Xvfb runs no window manager.
+    ''' </summary>
+    Private Shared Function Watched() As System.Windows.Forms.Form
         Dim parent As New System.Windows.Forms.Form With {.IsMdiContainer = True, .Size = New Size(800, 600), .StartPosition = FormStartPosition.Manual, .Location = New Point(0, 0)}
         Dim back As New System.Windows.Forms.Form With {.MdiParent = parent, .StartPosition = FormStartPosition.Manual, .Location = New Point(0, 0), .Size = New Size(300, 300)}
         Dim front As New System.Windows.Forms.Form With {.MdiParent = parent, .StartPosition = FormStartPosition.Manual, .Location = New Point(400, 0), .Size = New Size(300, 300)}
         parent.Show() : back.Show() : front.Show() : front.Activate()
         Application.DoEvents()
+        W.Forms.Common.ActiveOnMouseEnter(back)
+        Return back
+    End Function
+
+    <Fact>
+    Public Sub ActiveOnMouseEnterActivatesTheFormUnderTheMouse()
+        Dim back = Watched(), parent = back.MdiParent
         Try
-            W.Forms.Common.ActiveOnMouseEnter(back)
-            Cursor.Position = front.PointToScreen(New Point(100, 100))
+            Cursor.Position = parent.MdiChildren.Last().PointToScreen(New Point(100, 100))
             Assert.False(WaitFor(Function() parent.ActiveMdiChild Is back, 1.5))
             Cursor.Position = back.PointToScreen(New Point(100, 100))
             Assert.True(WaitFor(Function() parent.ActiveMdiChild Is back, 3))
         Finally
-            ' The check's timer keeps reading the form for as long as the program runs, so the
-            ' form is hidden rather than disposed.
-            parent.Hide()
+            parent.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ActiveOnMouseEnterWatchesTheClientAreaOnly()
+        Dim back = Watched(), parent = back.MdiParent
+        Try
+            Cursor.Position = back.PointToScreen(New Point(back.ClientSize.Width + 1, back.ClientSize.Height + 1))
+            Assert.False(WaitFor(Function() parent.ActiveMdiChild Is back, 1.5))
+            Cursor.Position = back.PointToScreen(New Point(0, 0))
+            Assert.True(WaitFor(Function() parent.ActiveMdiChild Is back, 3))
+        Finally
+            parent.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ActiveOnMouseEnterLetsGoOfADisposedForm()
+        Dim failures As New List(Of Exception)
+        Dim record As Threading.ThreadExceptionEventHandler = Sub(s, e) failures.Add(e.Exception)
+        AddHandler Application.ThreadException, record
+        Try
+            Watched().MdiParent.Dispose()
+            WaitFor(Function() failures.Count > 0, 1.5)
+        Finally
+            RemoveHandler Application.ThreadException, record
+        End Try
+        Assert.Empty(failures)
     End Sub
 
 End Class

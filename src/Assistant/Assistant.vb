@@ -144,6 +144,7 @@ Public Class Assistant
         Try
             If fenlaVio.Windows.Form.MessageBox.Dialog.Show("Sei sicuro?", "Svuota elenco...", MessageBoxButtons.YesNo, fenlaVio.Windows.Form.MessageBox.Dialog.Icon.Question) = DialogResult.Yes Then
                 lv.Items.Clear()
+                lblItemCount_Fill()
             End If
         Catch ex As Exception
             fenlaVio.Windows.Form.MessageBox.Dialog.Show(ex)

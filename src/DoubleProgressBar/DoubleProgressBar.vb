@@ -331,7 +331,7 @@ Namespace DoubleProgressBar
                 ' The Max - Min > 0 check above guards this division, and a bar with Max equal to
                 ' Min is not drawn. Example with the defaults (Min 0, Max 1000, Value 800) and
                 ' FullWidth 196: 0.8, PixelCount 157, BarCount CInt(15.2) = 15.
-                Dim Percentage As Double = m_BarTopStyle.Value / (m_BarTopStyle.Max - m_BarTopStyle.Min)
+                Dim Percentage As Double = (m_BarTopStyle.Value - m_BarTopStyle.Min) / (m_BarTopStyle.Max - m_BarTopStyle.Min)
                 Dim PixelCount As Integer = CInt(Percentage * FullWidth)
                 Dim BarCount As Integer = CInt(Percentage * ComponentsCount)
                 ' A narrower last segment fills whatever PixelCount leaves beyond the whole
@@ -424,7 +424,7 @@ Namespace DoubleProgressBar
                 ' This uses the same scaling as the top bar. With the defaults (Max 400, Value
                 ' 100) and FullWidth 196: 0.25, PixelCount 49, BarCount CInt(4.75) = 5. The whole
                 ' segments then reach x 50, past PixelCount, so no partial segment is drawn.
-                Dim Percentage As Double = m_BarBottomStyle.Value / (m_BarBottomStyle.Max - m_BarBottomStyle.Min)
+                Dim Percentage As Double = (m_BarBottomStyle.Value - m_BarBottomStyle.Min) / (m_BarBottomStyle.Max - m_BarBottomStyle.Min)
                 Dim PixelCount As Integer = CInt(Percentage * FullWidth)
                 Dim BarCount As Integer = CInt(Percentage * ComponentsCount)
                 Dim HasMiddleBar As Boolean = False

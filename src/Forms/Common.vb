@@ -10,6 +10,8 @@ Public Module Common
             ' forms.
             TimerCheck.Tag = frm
             AddHandler TimerCheck.Tick, AddressOf Timer_Tick
+            ' The timer stops and is released with its form.
+            AddHandler frm.Disposed, Sub() TimerCheck.Dispose()
             ' Enable timer.
             TimerCheck.Enabled = True
         Catch ex As Exception
@@ -25,16 +27,8 @@ Public Module Common
         Dim formWidth As Integer = frm.ClientSize.Width
         Dim formHeight As Integer = frm.ClientSize.Height
 
-        Dim clientAreaUpperLeft As New Point(0, 0)
-        clientAreaUpperLeft = frm.PointToScreen(clientAreaUpperLeft)
-
-        Dim clientAreaRect As Rectangle = _
-            New Rectangle(clientAreaUpperLeft.X - _
-                          frm.Left, _
-                          clientAreaUpperLeft.Y - _
-                          frm.Top, _
-                          formWidth, _
-                          formHeight)
+        ' mouseLocation is in client coordinates, so the client area starts at 0, 0.
+        Dim clientAreaRect As Rectangle = New Rectangle(0, 0, formWidth, formHeight)
         If clientAreaRect.Contains(mouseLocation) Then
             frm.Activate()
         End If

@@ -12,6 +12,7 @@ Friend Class frmMultiChooseDialog
         DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
     Public Shadows Function ShowDialog() As ToolStripButton
+        m_ItemSelected = New ToolStripButton
         MyBase.ShowDialog()
         Return m_ItemSelected
     End Function
