@@ -74,6 +74,28 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub Pie3DSlicesCoverTheirShareOfTheTopFace()
+        Dim chart As New W.Chart
+        chart.DrawStyle.Gallery = GalleryType.Pie
+        chart.DrawStyle.Effect_3D = True
+        Fill(chart, 10, 40, 25, 50)
+        Dim colours = {Color.Red, Color.Blue, Color.Lime, Color.Magenta}
+        For i = 0 To 3 : chart.Series(0)(i).Color = colours(i) : Next
+        Dim bmp = chart.DrawToBitmap(), argb = colours.Select(Function(c) c.ToArgb()).ToArray()
+        Dim counts(3) As Integer
+        For x = 0 To bmp.Width - 1
+            For y = 0 To bmp.Height - 1
+                Dim i = Array.IndexOf(argb, bmp.GetPixel(x, y).ToArgb())
+                If i >= 0 Then counts(i) += 1
+            Next
+        Next
+        Dim shares = counts.Select(Function(n) 100.0 * n / counts.Sum()).ToArray()
+        For i = 0 To 3
+            Assert.InRange(shares(i), {8, 32, 20, 40}(i) - 1, {8, 32, 20, 40}(i) + 1)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub PieLabelsFollowTheLabelFormat()
         Dim chart As New W.Chart
         Dim drawn As New List(Of String)

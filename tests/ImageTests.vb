@@ -29,45 +29,62 @@ Public Class ImageTests
         Find(Of ToolStrip)(f, "MainToolStrip").Items.Find(name, True).First().PerformClick()
     End Sub
 
+    Private Shared Function Shown(f As Form) As String
+        Dim img = Find(Of PictureBox)(f, "imgPhotoToEdit").Image
+        Return img.Width & "x" & img.Height & " " & Red(img)
+    End Function
+
+    ''' <summary>Saves through "Salva con nome", typing path in the save dialog.</summary>
+    Private Shared Sub SaveAs(f As Form, path As String)
+        Answer("DialogForm", Sub(d)
+                                 d.Controls.OfType(Of System.Windows.Forms.ComboBox).Where(Function(c) c.GetType() Is GetType(System.Windows.Forms.ComboBox)).Last().Text = path
+                                 d.Controls.OfType(Of System.Windows.Forms.Button).First(Function(b) b.Text = "Save").PerformClick()
+                             End Sub, Sub() CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("btnSaveAll"), ToolStripSplitButton).DropDownItems("btnSaveWithName").PerformClick())
+    End Sub
+
+    ''' <summary>Opens the properties window, types width if given, and answers OK or Cancel.</summary>
+    Private Shared Function Properties(f As Form, button As String, Optional width As String = Nothing) As String
+        Dim seen As String = Nothing
+        Answer("frmImageEditProperties",
+            Sub(p)
+                Dim box = Find(Of W.MultiBox)(p, "txtWidth")
+                seen = box.Value & "x" & Find(Of W.MultiBox)(p, "txtHeight").Value & " " & Find(Of CheckBox)(p, "chkSizeEgual").Checked
+                If width IsNot Nothing Then
+                    box.Value = width
+                    Raise(box, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                End If
+                Ui.Click(p, button)
+            End Sub, Sub() Press(f, "btnProperties"))
+        Return seen
+    End Function
+
     <Fact>
     Public Sub EditorZoomsRotatesFlipsResizesAndSaves()
         Dim dir = Folder()
         Dim path = IO.Path.Combine(dir, "foto.png")
         Picture().Save(path, Imaging.ImageFormat.Png)
         Dim seen As New List(Of String)
-        Dim shown = Function(f As Form)
-                        Dim img = Find(Of PictureBox)(f, "imgPhotoToEdit").Image
-                        Return img.Width & "x" & img.Height & " " & Red(img)
-                    End Function
         Answer("frmImageEdit",
             Sub(f)
                 Dim zoom = CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("cmbImageZoom"), ToolStripComboBox)
                 Dim status = Find(Of StatusStrip)(f, "MainStatus").Items("lblSize")
                 seen.Add(f.Text & " " & zoom.Text & " " & status.Text.Trim())
                 zoom.Text = "200 %" : zoom.SelectedIndex = 10
-                seen.Add(shown(f))
+                seen.Add(Shown(f))
                 zoom.SelectedIndex = 11
                 seen.Add(zoom.Text)
                 zoom.SelectedIndex = 9
                 For i = 1 To 4
                     Press(f, "btnRotate")
-                    seen.Add(shown(f))
+                    seen.Add(Shown(f))
                 Next
-                Press(f, "btnFlipHorizontal") : seen.Add(shown(f))
-                Press(f, "btnFlipVertical") : seen.Add(shown(f))
-                Press(f, "btnFlipHorizontal") : seen.Add(shown(f))
-                Press(f, "btnFlipVertical") : seen.Add(shown(f))
+                Press(f, "btnFlipHorizontal") : seen.Add(Shown(f))
+                Press(f, "btnFlipVertical") : seen.Add(Shown(f))
+                Press(f, "btnFlipHorizontal") : seen.Add(Shown(f))
+                Press(f, "btnFlipVertical") : seen.Add(Shown(f))
                 seen.Add(CStr(Find(Of ToolStrip)(f, "MainToolStrip").Items("btnImageEditProgramPath").Visible))
-
-                Answer("frmImageEditProperties",
-                    Sub(p)
-                        Dim width = Find(Of W.MultiBox)(p, "txtWidth")
-                        seen.Add(width.Value & "x" & Find(Of W.MultiBox)(p, "txtHeight").Value & " " & Find(Of CheckBox)(p, "chkSizeEgual").Checked)
-                        width.Value = "80"
-                        Raise(width, "OnValidating", New System.ComponentModel.CancelEventArgs())
-                        Ui.Click(p, "btnOK")
-                    End Sub, Sub() Press(f, "btnProperties"))
-                seen.Add(shown(f))
+                seen.Add(Properties(f, "btnOK", "80"))
+                seen.Add(Shown(f))
                 CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("btnSaveAll"), ToolStripSplitButton).DropDownItems("btnSave").PerformClick()
                 f.Close()
             End Sub, Sub() W.Image.Dialog.Edit(New IO.FileInfo(path)))
@@ -94,10 +111,7 @@ Public Class ImageTests
             Sub(f)
                 external = Find(Of ToolStrip)(f, "MainToolStrip").Items("btnImageEditProgramPath").Visible
                 Press(f, "btnRotate")
-                Answer("DialogForm", Sub(d)
-                                         d.Controls.OfType(Of System.Windows.Forms.ComboBox).Where(Function(c) c.GetType() Is GetType(System.Windows.Forms.ComboBox)).Last().Text = copy
-                                         d.Controls.OfType(Of System.Windows.Forms.Button).First(Function(b) b.Text = "Save").PerformClick()
-                                     End Sub, Sub() CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("btnSaveAll"), ToolStripSplitButton).DropDownItems("btnSaveWithName").PerformClick())
+                SaveAs(f, copy)
                 title = f.Text
                 f.Close()
             End Sub, Sub() W.Image.Dialog.Edit(New IO.FileInfo(path), program))
@@ -106,6 +120,54 @@ Public Class ImageTests
         Using saved = Image.FromFile(copy)
             Assert.Equal(New Size(20, 40), saved.Size)
             Assert.Equal(Imaging.ImageFormat.Bmp.Guid, saved.RawFormat.Guid)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditorSavesAndReportsThePictureAtItsOwnSizeWhateverTheZoom()
+        Dim path = IO.Path.Combine(Folder(), "foto.png")
+        Picture().Save(path, Imaging.ImageFormat.Png)
+        Dim size As String = Nothing
+        Answer("frmImageEdit",
+            Sub(f)
+                CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("cmbImageZoom"), ToolStripComboBox).Text = "50 %"
+                size = Properties(f, "btnCancel")
+                CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("btnSaveAll"), ToolStripSplitButton).DropDownItems("btnSave").PerformClick()
+                f.Close()
+            End Sub, Sub() W.Image.Dialog.Edit(New IO.FileInfo(path)))
+        Assert.Equal("40x20 True", size)
+        Using saved = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(path)))
+            Assert.Equal(New Size(40, 20), saved.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PropertiesAfterAQuarterTurnTakeTheSizeAsShown()
+        Dim seen As New List(Of String)
+        Answer("frmImageEdit",
+            Sub(f)
+                Press(f, "btnRotate")
+                seen.Add(Properties(f, "btnOK"))
+                seen.Add(Shown(f))
+                Properties(f, "btnOK", "40")
+                seen.Add(Shown(f))
+                f.Close()
+            End Sub, Sub() W.Image.Dialog.Edit(Picture(), "foto.png"))
+        Assert.Equal({"20x40 True", "20x40 ..R.", "40x80 ..R."}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub EditorOfAnImageSavesItAsAFileAndLeavesTheCallersImage()
+        Dim copy = IO.Path.Combine(Folder(), "copia.png")
+        Dim bmp = Picture()
+        Answer("frmImageEdit",
+            Sub(f)
+                SaveAs(f, copy)
+                f.Close()
+            End Sub, Sub() W.Image.Dialog.Edit(bmp, "foto.png"))
+        Assert.Equal("R...", Red(bmp))
+        Using saved = Image.FromFile(copy)
+            Assert.Equal(New Size(40, 20), saved.Size)
         End Using
     End Sub
 
@@ -145,6 +207,18 @@ Public Class ImageTests
         Dim numbered = Gallery(Folder(), True, True)
         Assert.Equal("1: e.tif|2: d.bmp|3: b.gif|4: a.jpg|5: c.png", Names(numbered))
         numbered.ParentForm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub GalleryFillsTheFolderItIsGiven()
+        Dim g = Gallery(Folder())
+        Dim other = Folder()
+        Picture().Save(IO.Path.Combine(other, "z.png"), Imaging.ImageFormat.Png)
+        g.ImageFill(other)
+        Assert.Equal("z.png", Names(g))
+        Assert.Equal(other, g.ImagePath)
+        Assert.Equal(other, CType(Field(g, "lblImagePath"), ToolStripItem).Text)
+        g.ParentForm.Dispose()
     End Sub
 
     <Fact>

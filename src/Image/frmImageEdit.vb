@@ -50,7 +50,8 @@ Friend Class frmImageEdit
     Public Sub New(ByVal image As System.Drawing.Image, ByVal name As String)
         Me.New()
 
-        m_PhotoSelected = image
+        ' The editor works on its own copy, which it disposes on closing.
+        m_PhotoSelected = New System.Drawing.Bitmap(image)
         m_PhotoName = name
 
         Text = m_PhotoName
@@ -144,10 +145,9 @@ Friend Class frmImageEdit
                 End If
 
 
-                ' Scaling comes last, so m_PhotoModified holds the zoomed image, and Save writes
-                ' these zoomed pixels.
-                m_PhotoModified = fenlaVio.Drawing.Image.Dialog.Scale(m_PhotoModified, ImageZoom)
-                imgPhotoToEdit.Image = m_PhotoModified
+                ' The zoom is for the view only, so m_PhotoModified, which Save writes, keeps the
+                ' picture's own size.
+                imgPhotoToEdit.Image = fenlaVio.Drawing.Image.Dialog.Scale(m_PhotoModified, ImageZoom)
 
                 ' This shows the size on screen after zoom, not the stored size.
                 lblSize.Text = "Dimensione: " & imgPhotoToEdit.Image.Width & "x" & imgPhotoToEdit.Image.Height & "   " & ""
@@ -184,9 +184,8 @@ Friend Class frmImageEdit
                 .Title = "Salva"
                 .Filter = "Bitmap|*.bmp|GIF|*.gif|TIFF|*.tif|JPEG|*.jpg|PNG|*.png"
                 .FileName = m_PhotoName
-                ' With the image-only constructor m_FullName is empty, and FileInfo throws here.
-                ' The Catch below shows that error.
-                .InitialDirectory = New System.IO.FileInfo(m_FullName).Directory.FullName
+                ' With the image-only constructor there is no file, so no folder to start in.
+                If m_FullName <> String.Empty Then .InitialDirectory = New System.IO.FileInfo(m_FullName).Directory.FullName
                 .OverwritePrompt = True
 
                 If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
@@ -231,14 +230,16 @@ Friend Class frmImageEdit
     Private Sub btnProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProperties.Click
         Try
             With New frmImageEditProperties
-                ' The dialog receives the size currently displayed, which includes the zoom.
+                ' The dialog receives the picture's size as shown, turned but not zoomed.
                 .ImageWidth = m_PhotoModified.Width
                 .ImageHeight = m_PhotoModified.Height
                 .SizeEgual = m_SizeEgual
                 If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     m_SizeEgual = .SizeEgual
-                    m_ResizingWidth = .ImageWidth
-                    m_ResizingHeight = .ImageHeight
+                    ' The resize comes before the turn, so a quarter turn swaps the size back.
+                    Dim turned As Boolean = m_PhotoRotate = Drawing.Image.Dialog.RotateAngle.RotateAngle90 OrElse m_PhotoRotate = Drawing.Image.Dialog.RotateAngle.RotateAngle270
+                    m_ResizingWidth = If(turned, .ImageHeight, .ImageWidth)
+                    m_ResizingHeight = If(turned, .ImageWidth, .ImageHeight)
 
                     ' This resets the zoom to 100 %, so the new size shows unscaled. The explicit
                     ' call below redraws even when the index was already 9.

@@ -660,6 +660,7 @@ Public Class ImageGalleryPreview
     Public Sub ImageFill(Optional ByVal ImagePath As String = "")
         Try
             If ImagePath.Length = 0 OrElse ImagePath <> m_ImagePath Then
+                If ImagePath.Length > 0 Then Me.ImagePath = ImagePath
                 ' The worker indexes items by position, so it is stopped before the list is
                 ' rebuilt.
                 If Me.m_threadThumbFill.ThreadState = Threading.ThreadState.Running Then

@@ -82,20 +82,20 @@ Public Module CreateGraphics
         Dim d As Single = Math.Max(10, Math.Min(area.Width - 140, area.Height - 2 * di.Font.Height - 20))
         Dim h As Single = If(depth, d * 0.6F, d), thick As Integer = If(depth, CInt(d * 0.12F), 0)
         Dim cx As Single = area.Left + area.Width / 2.0F, cy As Single = area.Top + (area.Height - thick) / 2.0F
-        Dim rect As New RectangleF(cx - d / 2, cy - h / 2, d, h)
+        Dim rect As New RectangleF(cx - d / 2, cy - h / 2, d, h), ratio As Double = h / d
         For k As Integer = thick To 1 Step -1
             Dim start As Single = -90
             For Each p As ChartData.Point In points
                 Dim sweep As Single = CSng(360 * p.Y / total)
-                g.FillPie(New SolidBrush(ControlPaint.Dark(p.Color)), rect.X, rect.Y + k, rect.Width, rect.Height, start, sweep)
+                g.FillPie(New SolidBrush(ControlPaint.Dark(p.Color)), rect.X, rect.Y + k, rect.Width, rect.Height, OnEllipse(start, ratio), OnEllipse(start + sweep, ratio) - OnEllipse(start, ratio))
                 start += sweep
             Next
         Next
         Dim angle As Single = -90
         For Each p As ChartData.Point In points
             Dim sweep As Single = CSng(360 * p.Y / total)
-            g.FillPie(New SolidBrush(p.Color), rect.X, rect.Y, rect.Width, rect.Height, angle, sweep)
-            g.DrawPie(New Pen(di.ForeColor), rect.X, rect.Y, rect.Width, rect.Height, angle, sweep)
+            g.FillPie(New SolidBrush(p.Color), rect.X, rect.Y, rect.Width, rect.Height, OnEllipse(angle, ratio), OnEllipse(angle + sweep, ratio) - OnEllipse(angle, ratio))
+            g.DrawPie(New Pen(di.ForeColor), rect.X, rect.Y, rect.Width, rect.Height, OnEllipse(angle, ratio), OnEllipse(angle + sweep, ratio) - OnEllipse(angle, ratio))
             If di.LabelStyle.Visible Then
                 Dim middle As Double = (angle + sweep / 2) * Math.PI / 180
                 Dim text As String = If(p.Caption <> String.Empty, p.Caption & ": ", "") & ValueText(di, p, total)
@@ -104,6 +104,16 @@ Public Module CreateGraphics
             angle += sweep
         Next
     End Sub
+
+    ''' <summary>
+    ''' GDI+ measures a pie's angles on the ellipse itself. This gives, in those terms, the point at
+    ''' angle a (degrees) of the round pie squashed to ratio, so that a slice keeps its share of the
+    ''' area.
+    ''' </summary>
+    Private Function OnEllipse(ByVal a As Double, ByVal ratio As Double) As Single
+        Dim r As Double = a * Math.PI / 180
+        Return CSng(a + Math.Atan((ratio - 1) * Math.Sin(r) * Math.Cos(r) / (Math.Cos(r) ^ 2 + ratio * Math.Sin(r) ^ 2)) * 180 / Math.PI)
+    End Function
 
     ''' <summary>Background, border and title; returns the area left under the title.</summary>
     Private Function DrawFrame(ByVal di As DrawInfo, ByVal g As Graphics) As Rectangle
