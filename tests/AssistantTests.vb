@@ -57,7 +57,7 @@ Public Class AssistantTests
         Dim a As New Assistant
         a.Add_Notify("Primo")
         a.Add_Notify("Secondo")
-        Answer("frmMessageBox", Sub(f) Ui.Click(f, "btn01"), Sub() Menu(a, "btnClear").PerformClick())
+        Said("btn01", Sub() Menu(a, "btnClear").PerformClick())
         Assert.Equal("Notifiche: 0", Menu(a, "lblItemCount").Text)
     End Sub
 

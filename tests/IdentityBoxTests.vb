@@ -61,16 +61,11 @@ Public Class IdentityBoxTests
     Public Sub FiscalCodeBoxGivesNoWarningWhileAValidCodeIsTyped()
         Dim box As New W.FiscalCodeBox.FiscalCodeBox
         Dim inner = CType(Field(box, "m_TextBox"), Control)
-        Dim warned = False
-        Answer("frmMessageBox", Sub(f)
-                                    warned = True
-                                    Ui.Click(f, "btn01")
-                                End Sub, Sub()
-                                             For Each c In "RSSMRA85T10A562S"
-                                                 inner.Text &= c
-                                             Next
-                                         End Sub)
-        Assert.False(warned)
+        Assert.Null(Said("btn01", Sub()
+                                      For Each c In "RSSMRA85T10A562S"
+                                          inner.Text &= c
+                                      Next
+                                  End Sub))
         Assert.True(CType(Field(box, "m_Button"), Control).Enabled)
     End Sub
 

@@ -86,16 +86,17 @@ Public Module CreateGraphics
         For k As Integer = thick To 1 Step -1
             Dim start As Single = -90
             For Each p As ChartData.Point In points
-                Dim sweep As Single = CSng(360 * p.Y / total)
-                g.FillPie(New SolidBrush(ControlPaint.Dark(p.Color)), rect.X, rect.Y + k, rect.Width, rect.Height, OnEllipse(start, ratio), OnEllipse(start + sweep, ratio) - OnEllipse(start, ratio))
+                Dim sweep As Single = CSng(360 * p.Y / total), from As Single = OnEllipse(start, ratio)
+                g.FillPie(New SolidBrush(ControlPaint.Dark(p.Color)), rect.X, rect.Y + k, rect.Width, rect.Height, from, OnEllipse(start + sweep, ratio) - from)
                 start += sweep
             Next
         Next
         Dim angle As Single = -90
         For Each p As ChartData.Point In points
-            Dim sweep As Single = CSng(360 * p.Y / total)
-            g.FillPie(New SolidBrush(p.Color), rect.X, rect.Y, rect.Width, rect.Height, OnEllipse(angle, ratio), OnEllipse(angle + sweep, ratio) - OnEllipse(angle, ratio))
-            g.DrawPie(New Pen(di.ForeColor), rect.X, rect.Y, rect.Width, rect.Height, OnEllipse(angle, ratio), OnEllipse(angle + sweep, ratio) - OnEllipse(angle, ratio))
+            Dim sweep As Single = CSng(360 * p.Y / total), from As Single = OnEllipse(angle, ratio)
+            Dim span As Single = OnEllipse(angle + sweep, ratio) - from
+            g.FillPie(New SolidBrush(p.Color), rect.X, rect.Y, rect.Width, rect.Height, from, span)
+            g.DrawPie(New Pen(di.ForeColor), rect.X, rect.Y, rect.Width, rect.Height, from, span)
             If di.LabelStyle.Visible Then
                 Dim middle As Double = (angle + sweep / 2) * Math.PI / 180
                 Dim text As String = If(p.Caption <> String.Empty, p.Caption & ": ", "") & ValueText(di, p, total)
