@@ -106,17 +106,26 @@ Public Class ImageTests
         Picture().Save(path, Imaging.ImageFormat.Png)
         Dim program = IO.Path.Combine(dir, "editor.sh")
         IO.File.WriteAllText(program, "")
-        Dim title As String = Nothing, external As Boolean
+        Dim title As String = Nothing, external As Boolean, seen As New List(Of String)
+        Dim file = Function()
+                       Using saved = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(copy)))
+                           Return saved.Width & "x" & saved.Height & " " & Red(saved)
+                       End Using
+                   End Function
         Answer("frmImageEdit",
             Sub(f)
                 external = Find(Of ToolStrip)(f, "MainToolStrip").Items("btnImageEditProgramPath").Visible
                 Press(f, "btnRotate")
                 SaveAs(f, copy)
                 title = f.Text
+                seen.Add(Shown(f)) : seen.Add(file())
+                CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("btnSaveAll"), ToolStripSplitButton).DropDownItems("btnSave").PerformClick()
+                seen.Add(file())
                 f.Close()
             End Sub, Sub() W.Image.Dialog.Edit(New IO.FileInfo(path), program))
         Assert.True(external)
         Assert.Equal("copia.bmp", title)
+        Assert.Equal({"20x40 ..R.", "20x40 ..R.", "20x40 ..R."}, seen)
         Using saved = Image.FromFile(copy)
             Assert.Equal(New Size(20, 40), saved.Size)
             Assert.Equal(Imaging.ImageFormat.Bmp.Guid, saved.RawFormat.Guid)

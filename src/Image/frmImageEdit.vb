@@ -194,8 +194,13 @@ Friend Class frmImageEdit
                     m_FullName = .FileName
                     btnSave.Visible = True
 
-                    ' The saved file becomes the new source, and later plain saves go to it.
+                    ' The saved file becomes the new source, and later plain saves go to it. It
+                    ' already holds the resize, turn and flip, so they are not applied again.
                     m_PhotoSelected = fenlaVio.Drawing.Image.Dialog.FromFile(.FileName)
+                    m_PhotoRotate = Drawing.Image.Dialog.RotateAngle.None
+                    m_PhotoFlip = Drawing.Image.Dialog.FlipType.None
+                    m_ResizingWidth = m_PhotoSelected.Width
+                    m_ResizingHeight = m_PhotoSelected.Height
                     m_PhotoName = Path.GetFileName(.FileName)
 
                     Me.Text = m_PhotoName
