@@ -81,9 +81,8 @@ Public Class EmailBox
     ''' </summary>
     Private Sub m_TextBox_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_TextBox.Validated
         If (m_TextBox.Text <> String.Empty) Then
-            ' The pattern is not anchored, so the check passes when any part of the text has
-            ' the shape of an address.
-            Dim x As New Regex("\w+([-+.']\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*")
+            ' The pattern is anchored, so the whole text must have the shape of an address.
+            Dim x As New Regex("^\w+([-+.']\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*$")
             Dim m As Match = x.Match(m_TextBox.Text)
 
             If m.Success Then

@@ -450,6 +450,8 @@ Public Class MultiBox
             ' Tests the raw text, not n, so an empty or non-numeric entry falls back to
             ' ValueOnError.
             If Not IsNumeric(m_TextBox.Text) Then n = m_ValueOnError
+            ' So does a Number outside the Integer range.
+            If m_Format = Drawing.Format.Common.Value.Number AndAlso IsNumeric(n) AndAlso (CDbl(n) > Integer.MaxValue Or CDbl(n) < Integer.MinValue) Then n = m_ValueOnError
         End If
 
         Select Case m_Format
@@ -458,8 +460,7 @@ Public Class MultiBox
                 ' current culture's separators.
                 m_TextBox.Text = FormatNumber(n, m_NumDigitAfterDecimal, TriState.UseDefault, TriState.UseDefault)
             Case Drawing.Format.Common.Value.Number
-                ' CInt rounds halves to even, so 2.5 gives 2 and 3.5 gives 4. A value outside
-                ' the Integer range throws.
+                ' CInt rounds halves to even, so 2.5 gives 2 and 3.5 gives 4.
                 m_TextBox.Text = CInt(n)
         End Select
 
@@ -513,15 +514,12 @@ Public Class MultiBox
                     Me.m_CheckBox.Font = Me.Font
                     Me.m_CheckBox.ForeColor = Me.ForeColor
                     ' Render runs on Caption, Font, ForeColor, DateFormat, AutoSize and Format
-                    ' changes. Each run unticks the box here and resets the date below to
-                    ' today.
-                    Me.m_CheckBox.Checked = False
+                    ' changes. It keeps the tick here and the date below; Format resets them.
                     Me.m_CheckBox.Dock = DockStyle.Fill
                 Case Drawing.Format.Common.Value.Date
                     Me.Controls.Add(m_DateTimePicker)
                     Me.m_DateTimePicker.Font = Me.Font
                     Me.m_DateTimePicker.CalendarForeColor = Me.ForeColor
-                    Me.m_DateTimePicker.Value = Today
                     Me.m_DateTimePicker.Dock = DockStyle.Fill
                 Case Drawing.Format.Common.Value.Number, Drawing.Format.Common.Value.Money, Drawing.Format.Common.Value.Text
                     Me.Controls.Add(Me.m_TextBox)

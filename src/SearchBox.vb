@@ -186,14 +186,18 @@ Public Class SearchBox
 
     Private Sub m_btnCancel_Click(sender As Object, e As EventArgs) Handles m_btnCancel.Click
         m_TextBox.Text = String.Empty
-        ' Emptying the collection makes Render switch back to the text box and search button.
-        m_Collection.Clear()
+        ' An empty collection makes Render switch back to the text box and search button; the
+        ' caller's collection is left as it was.
+        m_Collection = New Collection
+        m_CollectionIndex = 0
         Render()
         m_TextBox.Focus()
     End Sub
 
     Private Sub m_cmbItem_SelectedIndexChanged(sender As Object, e As EventArgs) Handles m_cmbItem.SelectedIndexChanged
-        ' Converts the zero-based drop-down index back to the one-based collection index.
+        ' Converts the zero-based drop-down index back to the one-based collection index. An index
+        ' already there was set by the buttons or the binding, which report it themselves.
+        If m_CollectionIndex = m_cmbItem.SelectedIndex + 1 Then Exit Sub
         m_CollectionIndex = m_cmbItem.SelectedIndex + 1
         m_lblProgress.Text = m_CollectionIndex & "/" & m_Collection.Count
         RaiseEvent NavigationChanged(m_Collection.Item(m_CollectionIndex), m_CollectionIndex)

@@ -98,7 +98,8 @@ Public Class TextBox
     End Sub
 
     Private Sub UpDateInterface()
-        If m_TextOnEmpty.Length > 0 Then
+        ' Text the user has entered stays; only an empty box takes the placeholder.
+        If m_TextOnEmpty.Length > 0 AndAlso (m_IsEmpty OrElse Text.Length = 0) Then
             ' Setting Text fires TextChanged, which clears m_IsEmpty and restores the normal
             ' colour. The two lines after undo that, so their order matters.
             Text = m_TextOnEmpty

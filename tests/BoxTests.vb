@@ -42,6 +42,9 @@ Public Class BoxTests
             box.Text = "Rossi"
             other.Focus()
             Assert.Equal(Color.Blue, box.ForeColor)
+            box.ForeColorOnEmpty = Color.Silver
+            Assert.Equal("Rossi", box.Text)
+            Assert.Equal(Color.Blue, box.ForeColor)
         Finally
             f.Dispose()
         End Try
@@ -122,6 +125,8 @@ Public Class BoxTests
             Assert.Equal("Via Roma n. 5 20100 Monza MI Italia", box.Text)
 
             Dim inner = CType(Field(box, "m_TextBox"), Control)
+            Raise(inner, "OnKeyUp", New KeyEventArgs(Keys.Tab))
+            Assert.Equal("Monza", box.Item.City)
             inner.Text = "Piazza Duomo"
             Raise(inner, "OnKeyUp", New KeyEventArgs(Keys.O))
             Assert.Equal("Piazza Duomo", box.Item.Name)

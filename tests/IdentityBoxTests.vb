@@ -60,13 +60,15 @@ Public Class IdentityBoxTests
     <Fact>
     Public Sub FiscalCodeBoxGivesNoWarningWhileAValidCodeIsTyped()
         Dim box As New W.FiscalCodeBox.FiscalCodeBox
-        Dim inner = CType(Field(box, "m_TextBox"), Control)
+        Dim inner = CType(Field(box, "m_TextBox"), TextBoxBase)
         Assert.Null(Said("btn01", Sub()
-                                      For Each c In "RSSMRA85T10A562S"
-                                          inner.Text &= c
+                                      For Each c In "rssmra85t10a562s"
+                                          inner.SelectedText = c
                                       Next
                                   End Sub))
         Assert.True(CType(Field(box, "m_Button"), Control).Enabled)
+        Assert.Equal("RSSMRA85T10A562S", inner.Text)
+        Assert.Equal(16, inner.SelectionStart)
     End Sub
 
     <Fact>
@@ -122,6 +124,8 @@ Public Class IdentityBoxTests
         edit("btnOK")
         Assert.Equal("Dott. Mario Luigi Rossi", box.Text)
         Assert.Equal("Dott. Mario Luigi Rossi", raised)
+        Raise(Field(box, "m_TextBox"), "OnKeyUp", New KeyEventArgs(Keys.Tab))
+        Assert.Equal("Dott.", box.Item.Title)
         Assert.Equal(fenlaVio.Common.Constant.Empty.Display, box.Item.TitleStrange)
     End Sub
 

@@ -16,11 +16,13 @@ Public Class MultiBoxTests
         Assert.IsType(Of CheckBox)(Inner(box))
         Assert.Equal("Attivo", Inner(box).Text)
         box.Value = "True"
+        box.Caption = "Sì"
         Assert.Equal("True", box.Value)
 
         box.Format = Value.Date
         Assert.IsAssignableFrom(Of DateTimePicker)(Inner(box))
         box.Value = #3/5/1990#.ToString()
+        box.DateFormat = DateTimePickerFormat.Long
         Assert.Equal(#3/5/1990#, CType(Inner(box), DateTimePicker).Value.Date)
 
         box.Format = Value.Text
@@ -41,6 +43,9 @@ Public Class MultiBoxTests
             box.Value = "3,6"
             Assert.Equal("4", box.Value)
             inner.Text = "tre"
+            Raise(inner, "OnValidated")
+            Assert.Equal("0", box.Value)
+            inner.Text = "99999999999"
             Raise(inner, "OnValidated")
             Assert.Equal("0", box.Value)
 

@@ -97,15 +97,17 @@ Partial Public Class AddressBox
         If frmAddress.ShowDialog = DialogResult.OK Then
             Me.m_TextBox.Text = Me.m_Item.Complete
         End If
+        frmAddress.Dispose()
         frmAddress = Nothing
     End Sub
 
     ''' <summary>
-    ''' Each key release replaces the item with a new one holding only the typed text as Name,
-    ''' dropping fields set through the dialog; since the field is WithEvents, the Refresh handler
-    ''' moves to the new item.
+    ''' A key release that changed the text replaces the item with a new one holding only the typed
+    ''' text as Name, dropping fields set through the dialog; since the field is WithEvents, the
+    ''' Refresh handler moves to the new item.
     ''' </summary>
     Private Sub m_TextBox_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles m_TextBox.KeyUp
+        If Me.m_TextBox.Text = Me.m_Item.Complete Then Exit Sub
         Me.m_Item = New Item
         Me.m_Item.Name = Me.m_TextBox.Text
     End Sub

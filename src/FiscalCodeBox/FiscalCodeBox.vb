@@ -83,8 +83,11 @@ Public Class FiscalCodeBox
     Private Sub m_TextBox_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles m_TextBox.Validated
         If m_TextBox.Text <> String.Empty Then
             Dim bCheck As Boolean = False
-            ' Uppercased before checking, so lowercase input is checked the same way.
+            ' Uppercased before checking, so lowercase input is checked the same way; the caret
+            ' stays where it was.
+            Dim caret As Integer = m_TextBox.SelectionStart
             m_TextBox.Text = m_TextBox.Text.ToUpper
+            m_TextBox.SelectionStart = caret
 
             ' Lengths other than 11 and 16 count as valid, so partial entries raise no warning and
             ' keep the button enabled.
@@ -119,6 +122,7 @@ Public Class FiscalCodeBox
             ' Raised only when the dialog closes with OK.
             RaiseEvent TextChanged(m_TextBox.Text)
         End If
+        f.Dispose()
         f = Nothing
     End Sub
     Private Sub Control_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize

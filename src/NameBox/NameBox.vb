@@ -71,12 +71,14 @@ Public Class NameBox
                 ' Only dialog confirmation raises this event; typing or setting Text does not.
                 RaiseEvent TextChanged(m_TextBox.Text)
             End If
+            .Dispose()
         End With
     End Sub
 
     Private Sub m_TextBox_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles m_TextBox.KeyUp
-        ' Every key release replaces the item with a new one holding only the typed text as Name,
-        ' so parts set through the dialog are dropped.
+        ' A key release that changed the text replaces the item with a new one holding only the
+        ' typed text as Name, so parts set through the dialog are dropped.
+        If m_TextBox.Text = m_Item.Complete Then Exit Sub
         m_Item = New Item
         m_Item.Name = m_TextBox.Text
     End Sub

@@ -31,8 +31,8 @@ Friend Class frmNameBox
 
 #Region "Function"
     Private Sub cmbTitle_Fill()
-        ' If loading fails, the exception is ignored and the combo stays unbound, so SelectedValue
-        ' is Nothing and Complete treats the title as empty.
+        ' If loading fails, the error is shown and the combo stays unbound, so OK keeps the stored
+        ' title.
         Dim objNameBoxData As fenlaVio.Common.Controls.NameBox.NameBoxData.TitleDataTable
         Try
             objNameBoxData = fenlaVio.Common.Controls.NameBox.Utility.GetTitle
@@ -45,6 +45,7 @@ Friend Class frmNameBox
             cmbTitle.ValueMember = objNameBoxData.TitleColumn.Caption
             cmbTitle.DataSource = objNameBoxData
         Catch ex As Exception
+            MessageBox.Dialog.Show(ex)
         End Try
     End Sub
 
@@ -59,6 +60,7 @@ Friend Class frmNameBox
             cmbTitleStrange.ValueMember = objNameBoxData.TitleStrangeColumn.Caption
             cmbTitleStrange.DataSource = objNameBoxData
         Catch ex As Exception
+            MessageBox.Dialog.Show(ex)
         End Try
     End Sub
 #End Region
@@ -66,14 +68,14 @@ Friend Class frmNameBox
 #Region "Event"
 
     ''' <summary>
-    ''' Six properties are set, so Refresh fires six times.
+    ''' Up to six properties are set, so Refresh fires up to six times.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        m_Item.Title = cmbTitle.SelectedValue
+        If cmbTitle.DataSource IsNot Nothing Then m_Item.Title = cmbTitle.SelectedValue
         m_Item.Name = txtName.Text
         m_Item.SecondName = txtSecondName.Text
         m_Item.LastName = txtLastName.Text
-        m_Item.TitleStrange = cmbTitleStrange.SelectedValue
+        If cmbTitleStrange.DataSource IsNot Nothing Then m_Item.TitleStrange = cmbTitleStrange.SelectedValue
         m_Item.Firm = txtFirm.Text
         DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
