@@ -1,10 +1,10 @@
 Public Class PopUp
 
     Public Sub Show(ByRef frm As System.Windows.Forms.Form, Optional ByVal Close As Boolean = True)
-        System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
         Dim PopUpOpen As OpenCallback = New OpenCallback(AddressOf Open)
-        ' Open runs on a thread-pool thread, so Show returns before the pop-up is created.
-        PopUpOpen.BeginInvoke(frm, Close, Nothing, Nothing)
+        ' Open runs on the caller's thread, which owns the form; the pop-up is shown modeless, so
+        ' Show returns while it slides up.
+        PopUpOpen.Invoke(frm, Close)
         PopUpOpen = Nothing
     End Sub
 

@@ -40,19 +40,19 @@ Friend Class PopUpForm
 #Region " METODI "
 
     Public Sub Show()
-        ' The working area's width and height serve as the right and bottom edges the form is
-        ' placed against.
-        m_X = Screen.GetWorkingArea(m_frm).Width
-        m_Y = Screen.GetWorkingArea(m_frm).Height
+        ' The working area's right and bottom edges are those the form is placed against.
+        m_X = Screen.GetWorkingArea(m_frm).Right
+        m_Y = Screen.GetWorkingArea(m_frm).Bottom
 
         ' The form starts right-aligned just below the bottom edge, out of view, and rises
-        ' from there.
+        ' from there; a manual start position keeps showing it from moving it elsewhere.
+        m_frm.StartPosition = FormStartPosition.Manual
         m_frm.Location = New System.Drawing.Point(m_X - m_frm.Width, m_Y)
-        m_timer1.Enabled = True
 
-        ' ShowDialog blocks, so the timer must be enabled first. The call returns once the
+        ' The timers run on the caller's message loop, once the shown form has joined it; the
         ' form is disposed at the end of the slide-down.
-        m_frm.ShowDialog()
+        m_frm.Show()
+        m_timer1.Enabled = True
 
     End Sub
 
@@ -101,7 +101,6 @@ Friend Class PopUpForm
             m_timer2.Stop()
             m_timer2.Enabled = False
             m_frm.Dispose()
-            Control.CheckForIllegalCrossThreadCalls = True
         End If
     End Sub
 

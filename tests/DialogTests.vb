@@ -104,16 +104,18 @@ Public Class DialogTests
 
     <Fact>
     Public Sub PopUpSlidesUpAtTheBottomRightAndClosesAfterThreeSeconds()
-        Dim frm As New System.Windows.Forms.Form With {.Width = 200, .Height = 100, .StartPosition = FormStartPosition.Manual}
+        Dim frm As New System.Windows.Forms.Form With {.Width = 200, .Height = 100}
         Dim area = Screen.GetWorkingArea(frm)
-        Dim raised As Boolean
+        Dim raised, onCaller As Boolean
         Dim started = Now
         Call New W.PopUp().Show(frm, True)
         Assert.True(WaitFor(Function()
                                 raised = raised OrElse (frm.Visible AndAlso frm.Top <= area.Height - frm.Height AndAlso frm.Left = area.Width - frm.Width)
+                                onCaller = onCaller OrElse (frm.Visible AndAlso Not frm.InvokeRequired)
                                 Return frm.IsDisposed
                             End Function, 15))
         Assert.True(raised)
+        Assert.True(onCaller)
         Assert.True((Now - started).TotalSeconds >= 3)
     End Sub
 

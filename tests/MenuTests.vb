@@ -175,6 +175,9 @@ Public Class MenuTests
         Assert.Equal("Chiudere fenlaVio.Windows.Form?", Said("btn02", Sub() b.Close()))
         Assert.False(b.IsDisposed)
         Assert.True(b.Visible)
+        Dim shutdown As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+        Raise(b, "OnFormClosing", shutdown)
+        Assert.False(shutdown.Cancel)
         Done(b)
     End Sub
 
@@ -228,7 +231,11 @@ Public Class MenuTests
         Assert.Equal("Informazioni su fenlaVio.Windows.Form", about)
         Assert.Equal("Chiudere fenlaVio.Windows.Form?", Said("btn02", Sub() c.Close()))
         Assert.False(c.IsDisposed)
-        Raise(c, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Dim shutdown As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+        Raise(c, "OnFormClosing", shutdown)
+        Assert.False(shutdown.Cancel)
+        Assert.Equal("Chiudere fenlaVio.Windows.Form?", Said("btn01", Sub() Raise(c, "OnKeyDown", New KeyEventArgs(Keys.Escape))))
+        Assert.Equal(DialogResult.OK, c.DialogResult)
         Assert.True(c.IsDisposed)
     End Sub
 

@@ -7,23 +7,24 @@ Public Class MessageBoxTests
     End Function
 
     <Theory>
-    <InlineData(MessageBoxButtons.OK, "&OK", "btn01", DialogResult.OK)>
-    <InlineData(MessageBoxButtons.OKCancel, "&OK|&Annulla", "btn02", DialogResult.Cancel)>
-    <InlineData(MessageBoxButtons.YesNo, "&Si|&No", "btn01", DialogResult.Yes)>
-    <InlineData(MessageBoxButtons.YesNoCancel, "&Si|&No|&Annulla", "btn02", DialogResult.No)>
-    <InlineData(MessageBoxButtons.RetryCancel, "&Riprova|&Annulla", "btn01", DialogResult.Retry)>
-    <InlineData(MessageBoxButtons.AbortRetryIgnore, "&Termina|&Riprova|&Ignora", "btn03", DialogResult.Ignore)>
-    Public Sub EachButtonSetShowsItsButtonsAndReturnsTheOneClicked(buttons As MessageBoxButtons, shown As String, click As String, expected As DialogResult)
-        Dim seen As String = Nothing, title As String = Nothing, message As String = Nothing, info As Boolean = True, icon As Image = Nothing
+    <InlineData(MessageBoxButtons.OK, "&OK", "btn01", DialogResult.OK, "&OK")>
+    <InlineData(MessageBoxButtons.OKCancel, "&OK|&Annulla", "btn02", DialogResult.Cancel, "&Annulla")>
+    <InlineData(MessageBoxButtons.YesNo, "&Si|&No", "btn01", DialogResult.Yes, "&No")>
+    <InlineData(MessageBoxButtons.YesNoCancel, "&Si|&No|&Annulla", "btn02", DialogResult.No, "&Annulla")>
+    <InlineData(MessageBoxButtons.RetryCancel, "&Riprova|&Annulla", "btn01", DialogResult.Retry, "&Annulla")>
+    <InlineData(MessageBoxButtons.AbortRetryIgnore, "&Termina|&Riprova|&Ignora", "btn03", DialogResult.Ignore, "&Termina")>
+    Public Sub EachButtonSetShowsItsButtonsAndReturnsTheOneClicked(buttons As MessageBoxButtons, shown As String, click As String, expected As DialogResult, focused As String)
+        Dim seen As String = Nothing, title As String = Nothing, message As String = Nothing, info As Boolean = True, icon As Image = Nothing, active As String = Nothing
         Dim result = Answer("frmMessageBox",
             Sub(f)
-                seen = Visible(f) : title = f.Text : message = Find(Of Label)(f, "lblMessage").Text
+                seen = Visible(f) : title = f.Text : message = Find(Of Label)(f, "lblMessage").Text : active = f.ActiveControl.Text
                 info = Find(Of Control)(f, "btnInfo").Visible : icon = Find(Of PictureBox)(f, "ingIcon").Image
                 Ui.Click(f, click)
             End Sub,
             Function() Dialog.Show("Testo", "Titolo", buttons, Dialog.Icon.Question))
         Assert.Equal(expected, result)
         Assert.Equal(shown, seen)
+        Assert.Equal(focused, active)
         Assert.Equal("Titolo", title)
         Assert.Equal("Testo", message)
         Assert.False(info)
@@ -74,6 +75,7 @@ Public Class MessageBoxTests
         Assert.Equal("Si sono verificati i seguenti errori:", title)
         Assert.StartsWith("Messaggio:" & vbNewLine & "esterno", details)
         Assert.Contains("Target:" & vbNewLine & "TheExceptionOverloadShowsMessageAndInnerMessage", details)
+        Assert.Equal("mai lanciata", Said("btn01", Sub() Dialog.Show(New Exception("mai lanciata"))))
     End Sub
 
 End Class

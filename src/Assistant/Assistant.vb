@@ -131,6 +131,7 @@ Public Class Assistant
                 ' With MultiSelect off, at most one row is selected.
                 Dim vItemFrm As New frmAssistantItemView(lv.SelectedItems(0))
                 vItemFrm.ShowDialog()
+                vItemFrm.Dispose()
                 vItemFrm = Nothing
             End If
         Catch ex As Exception
@@ -158,6 +159,7 @@ Public Class Assistant
         Try
             Dim o As New frmAssistantOptions(Me)
             o.ShowDialog()
+            o.Dispose()
             o = Nothing
             ' This is raised after the options dialog closes, whether or not the volume changed.
             RaiseEvent VolumeChange(m_Speech.Volume)

@@ -1,7 +1,8 @@
 Imports System.Windows.Forms.Form
 Namespace MessageBox
     ''' <summary>
-    ''' Each Show builds a new frmMessageBox and returns the result of showing it modally.
+    ''' Each Show builds a new frmMessageBox and returns the result of showing it modally, then
+    ''' disposes it.
     ''' </summary>
     Public Module Dialog
 
@@ -18,7 +19,7 @@ Namespace MessageBox
 #Region "Methods"
 
         Public Function Show(ByVal message As String, ByVal title As String, buttons As MessageBoxButtons, icon As Icon) As DialogResult
-            Dim oFormMessageBox As New frmMessageBox
+            Using oFormMessageBox As New frmMessageBox
             With oFormMessageBox
                 .Text = title
                 .Icon = icon
@@ -27,6 +28,7 @@ Namespace MessageBox
                 Return .ShowDialog()
 
             End With
+            End Using
         End Function
 
         ''' <summary>
@@ -45,7 +47,7 @@ Namespace MessageBox
         ''' that specifies which icon to display in the message box.
         ''' </param>
         Public Function Show(ByVal message As List(Of String), ByVal title As String, buttons As MessageBoxButtons, icon As Icon) As DialogResult
-            Dim oFormMessageBox As New frmMessageBox
+            Using oFormMessageBox As New frmMessageBox
             With oFormMessageBox
                 .Text = title
                 .Icon = icon
@@ -58,6 +60,7 @@ Namespace MessageBox
                 Next
                 Return .ShowDialog()
             End With
+            End Using
         End Function
 
         ''' <summary>
@@ -77,7 +80,7 @@ Namespace MessageBox
         ''' that specifies which icon to display in the message box.
         ''' </param>
         Public Function Show(ByVal message As String, ByVal title As String, ByVal details As List(Of String), buttons As MessageBoxButtons, icon As Icon) As DialogResult
-            Dim oFormMessageBox As New frmMessageBox
+            Using oFormMessageBox As New frmMessageBox
             With oFormMessageBox
                 .Text = title
                 .Icon = icon
@@ -94,10 +97,11 @@ Namespace MessageBox
                 End With
                 Return .ShowDialog()
             End With
+            End Using
         End Function
 
         Public Function Show(ByVal message As String, ByVal title As String, details As String, buttons As MessageBoxButtons, icon As Icon) As DialogResult
-            Dim oFormMessageBox As New frmMessageBox
+            Using oFormMessageBox As New frmMessageBox
             With oFormMessageBox
                 .Text = title
                 .Icon = icon
@@ -111,10 +115,11 @@ Namespace MessageBox
                 End With
                 Return .ShowDialog()
             End With
+            End Using
         End Function
 
         Public Function Show(ByVal ex As Exception) As DialogResult
-            Dim oFormMessageBox As New frmMessageBox
+            Using oFormMessageBox As New frmMessageBox
             With oFormMessageBox
                 .Text = "Si sono verificati i seguenti errori:"
                 .Icon = Icon.Errors
@@ -135,7 +140,8 @@ Namespace MessageBox
                 .txtDetails.Text &= vbNewLine
                 .txtDetails.Text &= "Stack:" & vbNewLine & ex.StackTrace & vbNewLine
                 .txtDetails.Text &= vbNewLine
-                .txtDetails.Text &= "Target:" & vbNewLine & ex.TargetSite.Name & vbNewLine
+                ' An exception never thrown has no target site.
+                .txtDetails.Text &= "Target:" & vbNewLine & If(ex.TargetSite Is Nothing, String.Empty, ex.TargetSite.Name) & vbNewLine
                 .txtDetails.Text &= vbNewLine
 
                 .txtDetails.Text &= vbNewLine
@@ -144,6 +150,7 @@ Namespace MessageBox
                 End With
                 Return .ShowDialog()
             End With
+            End Using
         End Function
 
 #End Region

@@ -24,19 +24,20 @@ Partial Friend Class frmMessageBox
         btnInfo.Visible = txtDetails.Text.Length > 0
 
         'Imposta il focus sul bottone in base ai pulsanti visualizzati
+        ' Select, unlike Focus, takes effect while the form is not yet visible.
         Select Case m_buttons
             Case System.Windows.Forms.MessageBoxButtons.AbortRetryIgnore
-                btn01.Focus()
+                btn01.Select()
             Case System.Windows.Forms.MessageBoxButtons.OK
-                btn01.Focus()
+                btn01.Select()
             Case System.Windows.Forms.MessageBoxButtons.OKCancel
-                btn02.Focus()
+                btn02.Select()
             Case System.Windows.Forms.MessageBoxButtons.RetryCancel
-                btn02.Focus()
+                btn02.Select()
             Case System.Windows.Forms.MessageBoxButtons.YesNo
-                btn02.Focus()
+                btn02.Select()
             Case System.Windows.Forms.MessageBoxButtons.YesNoCancel
-                btn03.Focus()
+                btn03.Select()
         End Select
     End Sub
 

@@ -440,8 +440,8 @@ Namespace Forms.Menu
         End Sub
 
         Private Sub frm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-            ' Only a close started by the user is confirmed. Any other close reason is always
-            ' cancelled at the Else branch.
+            ' Only a close started by the user is confirmed. Any other close reason, such as a
+            ' shutdown or the application's exit, goes ahead at the Else branch.
             If e.CloseReason = CloseReason.UserClosing Then
                 'Controllo se un'ipotetica finestra e non voglio chiudere
                 Dim closing As Boolean = fenlaVio.Windows.Form.MessageBox.Dialog.Show("Chiudere " & My.Application.Info.Title & "?", "Chiusura...", MessageBoxButtons.YesNo, fenlaVio.Windows.Form.MessageBox.Dialog.Icon.Question) = System.Windows.Forms.DialogResult.No
@@ -457,7 +457,7 @@ Namespace Forms.Menu
                     e.Cancel = closing
                 End If
             Else
-                e.Cancel = True
+                e.Cancel = False
             End If
         End Sub
 
@@ -970,6 +970,9 @@ Namespace Forms.Menu
             btnWindows.DropDownItems.Remove(sender.tag)
             ' sender.tag is the Windows menu item, and its Tag is the help-strip button.
             m_frmHelp.tsForms.Items.Remove(sender.tag.tag)
+            ' Both buttons and their icon pictures belong to this window alone.
+            sender.tag.tag.Image.Dispose() : sender.tag.tag.Dispose()
+            sender.tag.Image.Dispose() : sender.tag.Dispose()
 
             'rimuovo la finestra dalla lista
             For Each frm As System.Windows.Forms.Form In m_ChildForm

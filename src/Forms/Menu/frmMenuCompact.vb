@@ -137,8 +137,8 @@ Public Class frmMenuCompact
     End Sub
 
     ''' <summary>
-    ''' Only a close started by the user asks for confirmation; a close for any other reason is
-    ''' always cancelled.
+    ''' Only a close started by the user asks for confirmation; a close for any other reason, such
+    ''' as a shutdown or the application's exit, goes ahead.
     ''' </summary>
     Private Sub frm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If e.CloseReason = CloseReason.UserClosing Then
@@ -154,7 +154,7 @@ Public Class frmMenuCompact
                 Exit Sub
             End If
         Else
-            e.Cancel = True
+            e.Cancel = False
             Exit Sub
         End If
     End Sub
@@ -162,8 +162,8 @@ Public Class frmMenuCompact
     Private Sub frm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
-                ' Chiude la finestra se viene premuto il tasto ESC
-                Me.Dispose()
+                ' Chiude la finestra se viene premuto il tasto ESC, chiedendo conferma come la X
+                Me.Close()
         End Select
     End Sub
 

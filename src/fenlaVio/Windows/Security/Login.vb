@@ -18,6 +18,7 @@ Public Module Login
             id = formLogin.m_id
             password = formLogin.m_password
 
+            formLogin.Dispose()
             formLogin = Nothing
         Catch ex As Exception
             ' If this runs before the copy, id and password keep the caller's values.
