@@ -147,9 +147,10 @@ Partial Public Class BarCodePicture
             Dim g As Graphics = Graphics.FromImage(b)
             ' A new 32bpp ARGB bitmap starts transparent, and the white fill gives the saved image
             ' an opaque background.
-            g.FillRectangle(New SolidBrush(System.Drawing.Color.White), 0, 0, Me.Width, Me.Height)
+            g.FillRectangle(System.Drawing.Brushes.White, 0, 0, Me.Width, Me.Height)
             Me.DrawGraphic(g)
             b.Save(filename)
+            g.Dispose() : b.Dispose()
         Catch ex As Exception
             ' Failures, such as a bad path, are shown in a dialog rather than raised to the
             ' caller.

@@ -63,6 +63,7 @@ Public Class Label
                 ' The -1 keeps the edges inside the window: a 100x20 label gets a rectangle
                 ' from 0,0 to 99,19.
                 g.DrawRectangle(o, New Rectangle(0, 0, Width - 1, Height - 1))
+                g.Dispose() : o.Dispose()
                 ReleaseDC(Handle, h)
             Else
                 MyBase.WndProc(m)

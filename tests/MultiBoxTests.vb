@@ -148,6 +148,11 @@ Public Class MultiBoxTests
         Assert.Equal(200, running.Value)
         Assert.Equal("200 %", running.Controls.OfType(Of System.Windows.Forms.Label).Single().Text)
         Assert.Equal(200, running.Controls.OfType(Of ProgressBar).Single().Value)
+        Dim old = running.Controls.OfType(Of ProgressBar).Single()
+        running.ProgressMaximum = 150
+        running.Status = PL.ProgressListItem.ItemStatus.Progress
+        Assert.Equal("150 %", running.Controls.OfType(Of System.Windows.Forms.Label).Single().Text)
+        Assert.True(old.IsDisposed)
 
         list.Items.Remove(failed)
         Assert.Equal({done, running}, Rows(list).Take(2))

@@ -32,7 +32,7 @@ Public Class HTMLBox
    
     Public Overrides Property Text As String
         Set(value As String)
-            wbBody.DocumentText = Value.Replace("\r\n", "<br>")
+            wbBody.DocumentText = Value.Replace(vbCrLf, "<br>")
         End Set
         Get
             Return wbBody.DocumentText
@@ -221,7 +221,14 @@ Public Class HTMLBox
         Dim fbd As New System.Windows.Forms.ColorDialog()
 
         'Sistema il colore corrente
-        fbd.Color = ColorTranslator.FromHtml(Me.wbBody.Document.DomDocument.queryCommandValue("ForeColor").ToString)
+        ' The query gives a number (0x00BBGGRR), a colour text, or nothing for a selection of
+        ' several colours, which leaves the dialog's colour as it is.
+        Dim current As Object = Me.wbBody.Document.DomDocument.queryCommandValue("ForeColor")
+        If IsNumeric(current) Then
+            fbd.Color = ColorTranslator.FromWin32(CInt(current))
+        ElseIf current IsNot Nothing AndAlso Not IsDBNull(current) Then
+            fbd.Color = ColorTranslator.FromHtml(current.ToString)
+        End If
 
         If (fbd.ShowDialog() = DialogResult.OK) Then
             Dim rv As String = fbd.Color.Name

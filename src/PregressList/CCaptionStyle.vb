@@ -23,7 +23,7 @@ Namespace PregressList
              ";" & _
              m_visible.ToString & _
              ";" & _
-             m_visible.ToString & _
+             m_color.ToString & _
              ";" & _
              m_font.ToString
     End Function

@@ -166,7 +166,10 @@ Namespace PregressList
 
         Public Sub Render()
             ' Each call discards the label and bar and creates new ones, so never keep references
-            ' to them between renders.
+            ' to them between renders. The old ones are released; the picture box stays.
+            For Each old As Control In Me.Controls.OfType(Of Control).ToArray()
+                If old IsNot m_PictureBox Then old.Dispose()
+            Next
             Me.Controls.Clear()
             Me.Controls.Add(m_PictureBox)
             Dim oLbl As New Label
@@ -203,8 +206,8 @@ Namespace PregressList
                     oPrBar.Minimum = m_ProgressMinimum
                     oPrBar.Maximum = m_ProgressMaximum
                     ' The value must lie within the bounds just set on the bar, or the bar rejects
-                    ' it.
-                    oPrBar.Value = m_value
+                    ' it; bounds changed after Value was set are met here.
+                    oPrBar.Value = Math.Min(Math.Max(m_value, m_ProgressMinimum), m_ProgressMaximum)
                     oPrBar.Height = Me.Height
                     ' The bar starts 52 pixels after the icon, leaving room for the 50 pixel
                     ' percentage label plus a 2 pixel gap.
