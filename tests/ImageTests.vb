@@ -74,6 +74,9 @@ Public Class ImageTests
                 zoom.SelectedIndex = 11
                 seen.Add(zoom.Text)
                 zoom.SelectedIndex = 9
+                Dim before = Find(Of PictureBox)(f, "imgPhotoToEdit").Image
+                Press(f, "btnFlipHorizontal") : Press(f, "btnFlipHorizontal")
+                Assert.Throws(Of ArgumentException)(Function() before.Width)
                 For i = 1 To 4
                     Press(f, "btnRotate")
                     seen.Add(Shown(f))
@@ -102,10 +105,11 @@ Public Class ImageTests
     <Fact>
     Public Sub EditorSavesAsANewFileAndGoesOnWithIt()
         Dim dir = Folder()
-        Dim path = IO.Path.Combine(dir, "foto.png"), copy = IO.Path.Combine(dir, "copia.bmp")
+        Dim path = IO.Path.Combine(dir, "foto.png"), copy = IO.Path.Combine(dir, "la copia.bmp")
         Picture().Save(path, Imaging.ImageFormat.Png)
-        Dim program = IO.Path.Combine(dir, "editor.sh")
-        IO.File.WriteAllText(program, "")
+        Dim program = IO.Path.Combine(dir, "editor.sh"), args = IO.Path.Combine(dir, "args")
+        IO.File.WriteAllText(program, "#!/bin/sh" & vbLf & "printf '%s|' ""$@"" > " & args & vbLf)
+        Process.Start("chmod", "+x " & program).WaitForExit()
         Dim title As String = Nothing, external As Boolean, seen As New List(Of String)
         Dim file = Function()
                        Using saved = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(copy)))
@@ -121,10 +125,13 @@ Public Class ImageTests
                 seen.Add(Shown(f)) : seen.Add(file())
                 CType(Find(Of ToolStrip)(f, "MainToolStrip").Items("btnSaveAll"), ToolStripSplitButton).DropDownItems("btnSave").PerformClick()
                 seen.Add(file())
+                Press(f, "btnImageEditProgramPath")
                 f.Close()
             End Sub, Sub() W.Image.Dialog.Edit(New IO.FileInfo(path), program))
         Assert.True(external)
-        Assert.Equal("copia.bmp", title)
+        Assert.True(WaitFor(Function() IO.File.Exists(args), 5))
+        Assert.Equal(copy & "|", IO.File.ReadAllText(args))
+        Assert.Equal("la copia.bmp", title)
         Assert.Equal({"20x40 ..R.", "20x40 ..R.", "20x40 ..R."}, seen)
         Using saved = Image.FromFile(copy)
             Assert.Equal(New Size(20, 40), saved.Size)
@@ -223,20 +230,31 @@ Public Class ImageTests
         Dim g = Gallery(Folder())
         Dim other = Folder()
         Picture().Save(IO.Path.Combine(other, "z.png"), Imaging.ImageFormat.Png)
+        g.ImagePreview = True
+        Dim first = CType(Field(g, "m_threadThumbFill"), Threading.Thread)
+        Threading.Thread.Sleep(300)
         g.ImageFill(other)
         Assert.Equal("z.png", Names(g))
         Assert.Equal(other, g.ImagePath)
         Assert.Equal(other, CType(Field(g, "lblImagePath"), ToolStripItem).Text)
+        Dim second = CType(Field(g, "m_threadThumbFill"), Threading.Thread)
+        Assert.True(WaitFor(Function() Not first.IsAlive AndAlso Not second.IsAlive))
+        Application.DoEvents()
+        Assert.Equal(2, CType(Field(g, "lvPhotoImage"), ListView).LargeImageList.Images.Count)
         g.ParentForm.Dispose()
     End Sub
 
     <Fact>
     Public Sub GalleryLoadsThumbnailsInTheBackgroundAndRestoresThePlaceholders()
-        Dim g = Gallery(Folder())
+        Dim dir = Folder()
+        Dim g = Gallery(dir)
         Dim list = CType(Field(g, "lvPhotoImage"), ListView)
-        g.ImagePreview = True
-        Dim thread = CType(Field(g, "m_threadThumbFill"), Threading.Thread)
-        Assert.True(WaitFor(Function() thread.ThreadState = Threading.ThreadState.Stopped))
+        ' One picture is open in another program, for reading only.
+        Using held As New IO.FileStream(IO.Path.Combine(dir, "c.png"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            g.ImagePreview = True
+            Dim thread = CType(Field(g, "m_threadThumbFill"), Threading.Thread)
+            Assert.True(WaitFor(Function() thread.ThreadState = Threading.ThreadState.Stopped))
+        End Using
         Application.DoEvents()
         Assert.Equal({1, 2, 3, 4, 5}, list.Items.Cast(Of ListViewItem).Select(Function(i) i.ImageIndex).ToArray())
         Assert.Equal(g.ImageSize, list.LargeImageList.ImageSize)
@@ -303,6 +321,8 @@ Public Class ImageTests
         Assert.Equal("e.tif|b.gif|a.jpg|d.bmp|c.png", Names(g))
 
         g.SaveOrder()
+        Assert.Equal("005_e.tif", g.ItemByIndex(0).Name)
+        Assert.True(g.ItemByIndex(0).Exists)
         Dim files = Function() IO.Directory.GetFiles(dir).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(n) n).ToArray()
         Assert.Equal({"001_c.png", "002_d.bmp", "003_a.jpg", "004_b.gif", "005_e.tif", "note.txt"}, files())
         g.ImageFill()

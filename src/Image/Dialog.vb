@@ -8,6 +8,7 @@ Namespace Image
 
                 ' Blocks until the user closes the editor window.
                 frm.ShowDialog()
+                frm.Dispose()
                 frm = Nothing
             Catch ex As Exception
                 fenlaVio.Windows.Form.MessageBox.Dialog.Show(ex)
@@ -17,6 +18,7 @@ Namespace Image
             Try
                 Dim frm As New frmImageEdit(Image, Name)
                 frm.ShowDialog()
+                frm.Dispose()
                 frm = Nothing
             Catch ex As Exception
                 fenlaVio.Windows.Form.MessageBox.Dialog.Show(ex)

@@ -107,14 +107,20 @@ Friend Class frmImageEdit
 
             If Not IsNothing(Me.m_PhotoSelected) Then
                 ' Every pass starts again from the loaded image, so rotate and flip are stored as
-                ' state and reapplied rather than accumulated on the pixels.
+                ' state and reapplied rather than accumulated on the pixels. The previous pass's
+                ' pictures and this pass's steps are released once they are replaced.
+                Dim previous As System.Drawing.Image = m_PhotoModified, shown As System.Drawing.Image = imgPhotoToEdit.Image
                 m_PhotoModified = m_PhotoSelected
 
                 ' Resize runs before rotate, so the target width and height refer to the unrotated
                 ' orientation.
                 m_PhotoModified = fenlaVio.Drawing.Image.Dialog.Resize(m_PhotoModified, m_ResizingWidth, m_ResizingHeight)
+                Dim resized As System.Drawing.Image = m_PhotoModified
                 m_PhotoModified = fenlaVio.Drawing.Image.Dialog.Rotate(m_PhotoModified, m_PhotoRotate)
+                Dim turned As System.Drawing.Image = m_PhotoModified
                 m_PhotoModified = fenlaVio.Drawing.Image.Dialog.Flip(m_PhotoModified, m_PhotoFlip)
+                resized.Dispose() : turned.Dispose()
+                If previous IsNot Nothing AndAlso previous IsNot m_PhotoSelected Then previous.Dispose()
 
                 Dim ImageZoom As Single
                 If Me.cmbImageZoom.Text <> "Pagina" Then
@@ -148,6 +154,7 @@ Friend Class frmImageEdit
                 ' The zoom is for the view only, so m_PhotoModified, which Save writes, keeps the
                 ' picture's own size.
                 imgPhotoToEdit.Image = fenlaVio.Drawing.Image.Dialog.Scale(m_PhotoModified, ImageZoom)
+                If shown IsNot Nothing Then shown.Dispose()
 
                 ' This shows the size on screen after zoom, not the stored size.
                 lblSize.Text = "Dimensione: " & imgPhotoToEdit.Image.Width & "x" & imgPhotoToEdit.Image.Height & "   " & ""
@@ -222,7 +229,8 @@ Friend Class frmImageEdit
             ' The path is checked again at click time because the file may have gone since the
             ' button was shown. A form without a file path never launches the program.
             If System.IO.File.Exists(m_ImageEditProgramPath) AndAlso m_FullName.Length > 0 Then
-                System.Diagnostics.Process.Start(m_ImageEditProgramPath, m_FullName)
+                ' Quoted, so a path with spaces reaches the program as one argument.
+                System.Diagnostics.Process.Start(m_ImageEditProgramPath, """" & m_FullName & """")
             End If
         Catch ex As Exception
             fenlaVio.Windows.Form.MessageBox.Dialog.Show(ex)
@@ -251,6 +259,7 @@ Friend Class frmImageEdit
                     cmbImageZoom.SelectedIndex = 9
                     imgPhotoResize()
                 End If
+                .Dispose()
             End With
         Catch ex As Exception
             fenlaVio.Windows.Form.MessageBox.Dialog.Show(ex)

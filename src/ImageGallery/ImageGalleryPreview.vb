@@ -172,7 +172,7 @@ Public Class ImageGalleryPreview
                 ' A running worker reads m_ImagePreview on each item, leaves its loop and clears
                 ' the view itself. Clearing here at the same time would pull images out from under
                 ' it.
-                If Me.m_threadThumbFill.ThreadState <> Threading.ThreadState.Running Then ClearListView()
+                If Not Me.m_threadThumbFill.IsAlive Then ClearListView()
             End If
             RaiseEvent Preview_Changed(value)
         End Set
@@ -403,7 +403,8 @@ Public Class ImageGalleryPreview
     ''' </summary>
     Private Sub ImageGalleryPreview_Disposed(ByVal sender As Object, ByVal e As EventArgs)
         Try
-            If Me.m_threadThumbFill.ThreadState = Threading.ThreadState.Running Then
+            ' A worker waiting on the UI thread is alive too, and is stopped as well.
+            If Me.m_threadThumbFill.IsAlive Then
                 Me.m_threadThumbFill.Abort()
                 Me.m_threadThumbFill.Join()
             End If
@@ -493,6 +494,8 @@ Public Class ImageGalleryPreview
                 ' A fresh thumbnail is appended and the item points at it. Earlier thumbnails for
                 ' the same file stay in the image list.
                 Dim img As System.Drawing.Image = FromFile(imageItem.Index, imageItem.FullName)
+                ' A file that cannot be loaded keeps its thumbnail.
+                If IsNothing(img) Then Exit Sub
                 AddImageListPhoto(img.GetThumbnailImage(Me.ImageListPhoto.ImageSize.Width, Me.ImageListPhoto.ImageSize.Height, Nothing, IntPtr.Zero))
                 img.Dispose()
                 SetlvPhotoImageIndex(imageItem.Index, Me.ImageListPhoto.Images.Count - 1)
@@ -518,7 +521,8 @@ Public Class ImageGalleryPreview
 
         Try
             Dim bm As New System.Drawing.Bitmap(Me.ImageListPhoto.ImageSize.Width, Me.ImageListPhoto.ImageSize.Height)
-            Using fs As New FileStream(FullName, FileMode.Open)
+            ' Read access is enough, and opens a read-only file or one another program holds.
+            Using fs As New FileStream(FullName, FileMode.Open, FileAccess.Read)
                 pic.Image = System.Drawing.Image.FromStream(fs)
                 ' Drawing happens inside the Using, because an image from FromStream needs its
                 ' stream open while it is drawn.
@@ -526,6 +530,8 @@ Public Class ImageGalleryPreview
             End Using
             ' Records the full image size, not the thumbnail size, for the size label.
             SetImageSize(ItemIndex, pic.Image.Size)
+            ' Only the thumbnail is kept; the full-size image and the box are released.
+            pic.Image.Dispose() : pic.Dispose()
             Return bm
         Catch ex As Exception
             Return Nothing
@@ -654,6 +660,9 @@ Public Class ImageGalleryPreview
                 nomeFile = Format(Me.lvPhotoImage.Items.Count - lvitem.Index, "000") & "_" & FileInfo.Name
             End If
             FileInfo.MoveTo(Path.Combine(FileInfo.Directory.FullName, nomeFile))
+            ' The item follows its file, so later operations find it.
+            lvitem.FileName = nomeFile
+            lvitem.FullName = FileInfo.FullName
         Next
     End Sub
 
@@ -662,8 +671,8 @@ Public Class ImageGalleryPreview
             If ImagePath.Length = 0 OrElse ImagePath <> m_ImagePath Then
                 If ImagePath.Length > 0 Then Me.ImagePath = ImagePath
                 ' The worker indexes items by position, so it is stopped before the list is
-                ' rebuilt.
-                If Me.m_threadThumbFill.ThreadState = Threading.ThreadState.Running Then
+                ' rebuilt, also while it waits on the UI thread.
+                If Me.m_threadThumbFill.IsAlive Then
                     Me.m_threadThumbFill.Abort()
                     Me.m_threadThumbFill.Join()
                 End If
