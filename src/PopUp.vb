@@ -1,14 +1,10 @@
 Public Class PopUp
 
     Public Sub Show(ByRef frm As System.Windows.Forms.Form, Optional ByVal Close As Boolean = True)
-        Dim PopUpOpen As OpenCallback = New OpenCallback(AddressOf Open)
         ' Open runs on the caller's thread, which owns the form; the pop-up is shown modeless, so
         ' Show returns while it slides up.
-        PopUpOpen.Invoke(frm, Close)
-        PopUpOpen = Nothing
+        Open(frm, Close)
     End Sub
-
-    Friend Delegate Sub OpenCallback(ByRef frm As System.Windows.Forms.Form, ByVal Close As Boolean)
 
     Friend Sub Open(ByRef frm As System.Windows.Forms.Form, ByVal Close As Boolean)
         Dim frmPopUp As PopUpForm = New PopUpForm(frm, Close)
