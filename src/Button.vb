@@ -7,7 +7,7 @@ Public Class Button : Inherits System.Windows.Forms.Button
     Private m_BackColor_OnMouseHover As System.Drawing.Color = System.Drawing.SystemColors.Control
     Private m_BackColor_OnMouseLeave As System.Drawing.Color = System.Drawing.SystemColors.Control
 
-    Public Shadows Property BackColor_OnMouseHover As System.Drawing.Color
+    Public Property BackColor_OnMouseHover As System.Drawing.Color
         Get
             Return m_BackColor_OnMouseHover
         End Get
@@ -16,7 +16,7 @@ Public Class Button : Inherits System.Windows.Forms.Button
         End Set
     End Property
 
-    Public Shadows Property BackColor_OnMouseLeave As System.Drawing.Color
+    Public Property BackColor_OnMouseLeave As System.Drawing.Color
         Get
             Return m_BackColor_OnMouseLeave
         End Get

@@ -3,9 +3,9 @@
 ''' </summary>
 Public Class ColorBox : Inherits UserControl
     ''' <summary>
-    ''' Starts as Nothing, which converts to Color.Empty until Value is set.
+    ''' Starts as Color.Empty until Value is set.
     ''' </summary>
-    Private m_Value As Object
+    Private m_Value As System.Drawing.Color
     ''' <summary>
     ''' One dialog is reused, so its custom colours survive between clicks.
     ''' </summary>
@@ -13,7 +13,7 @@ Public Class ColorBox : Inherits UserControl
 
     Public Property Value() As System.Drawing.Color
         Get
-            Return CType(m_Value, System.Drawing.Color)
+            Return m_Value
         End Get
         Set(ByVal value As System.Drawing.Color)
             m_Value = value
@@ -30,21 +30,18 @@ Public Class ColorBox : Inherits UserControl
         Cursor = Cursors.Hand
     End Sub
     Private Sub ColorBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Click
-        Dim CD As ColorDialog
         Try
-            CD = m_CD
-            CD.Color = CType(m_Value, System.Drawing.Color)
+            m_CD.Color = m_Value
             ' Cancel leaves Value unchanged; OK goes through the setter so the box repaints.
-            If CD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Value = CD.Color
+            If m_CD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                Value = m_CD.Color
             End If
-            CD = Nothing
         Catch ex As Exception
             MessageBox.Dialog.Show(ex)
         End Try
     End Sub
 
     Public Sub Render()
-        BackColor = CType(m_Value, System.Drawing.Color)
+        BackColor = m_Value
     End Sub
 End Class

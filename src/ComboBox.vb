@@ -7,7 +7,7 @@ Public Class ComboBox : Inherits System.Windows.Forms.ComboBox
     Private m_BackColor_OnEnter As System.Drawing.Color = System.Drawing.Color.FromArgb(&HF7, &HF9, &H9F)
     Private m_BackColor_OnLeave As System.Drawing.Color = System.Drawing.SystemColors.Window
 
-    Public Shadows Property BackColor_OnEnter As System.Drawing.Color
+    Public Property BackColor_OnEnter As System.Drawing.Color
         Get
             Return m_BackColor_OnEnter
         End Get
@@ -16,7 +16,7 @@ Public Class ComboBox : Inherits System.Windows.Forms.ComboBox
         End Set
     End Property
 
-    Public Shadows Property BackColor_OnLeave As System.Drawing.Color
+    Public Property BackColor_OnLeave As System.Drawing.Color
         Get
             Return m_BackColor_OnLeave
         End Get
