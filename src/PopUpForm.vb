@@ -11,11 +11,11 @@ Friend Class PopUpForm
     Protected m_Y As Integer
 
     ' Visibilita'
-    Protected WithEvents m_timer1 As Timer
-    Protected WithEvents m_timer2 As Timer
+    Protected WithEvents m_timerRise As Timer
+    Protected WithEvents m_timerFall As Timer
 
     ' Tempo di ritenzione
-    Protected WithEvents m_timer3 As Timer
+    Protected WithEvents m_timerHold As Timer
     Private m_Close As Boolean
 
 #End Region
@@ -26,12 +26,12 @@ Friend Class PopUpForm
         m_X = 0
         m_Y = 0
         m_frm = frm
-        m_timer1 = New Timer()
-        m_timer1.Interval = 10
-        m_timer2 = New Timer()
-        m_timer2.Interval = 10
-        m_timer3 = New Timer()
-        m_timer3.Interval = 3000
+        m_timerRise = New Timer()
+        m_timerRise.Interval = 10
+        m_timerFall = New Timer()
+        m_timerFall.Interval = 10
+        m_timerHold = New Timer()
+        m_timerHold.Interval = 3000
         m_Close = Close
     End Sub
 
@@ -52,7 +52,7 @@ Friend Class PopUpForm
         ' The timers run on the caller's message loop, once the shown form has joined it; the
         ' form is disposed at the end of the slide-down.
         m_frm.Show()
-        m_timer1.Enabled = True
+        m_timerRise.Enabled = True
 
     End Sub
 
@@ -60,7 +60,7 @@ Friend Class PopUpForm
 
 #Region " EVENTI "
 
-    Private Sub m_timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_timer1.Tick
+    Private Sub m_timerRise_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_timerRise.Tick
         Dim locY As Integer = m_frm.Location.Y
 
         m_frm.Refresh()
@@ -69,28 +69,28 @@ Friend Class PopUpForm
         If locY > m_Y - m_frm.Height Then
             m_frm.Location = New System.Drawing.Point(m_X - m_frm.Width, locY - 8)
         Else
-            m_timer1.Stop()
-            m_timer1.Enabled = False
+            m_timerRise.Stop()
+            m_timerRise.Enabled = False
             ' Without auto-close the form stays up until the caller closes it.
             If m_Close = True Then
-                m_timer3.Start()
-                m_timer3.Enabled = True
+                m_timerHold.Start()
+                m_timerHold.Enabled = True
             End If
         End If
     End Sub
 
-    Private Sub m_timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_timer3.Tick
-        m_timer2.Start()
-        m_timer2.Enabled = True
+    Private Sub m_timerHold_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_timerHold.Tick
+        m_timerFall.Start()
+        m_timerFall.Enabled = True
     End Sub
 
-    Private Sub m_timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_timer2.Tick
+    Private Sub m_timerFall_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_timerFall.Tick
         Dim locY As Integer
 
         ' Stops the hold timer on the first slide-down tick, so the slide-down starts only
         ' once.
-        m_timer3.Stop()
-        m_timer3.Enabled = False
+        m_timerHold.Stop()
+        m_timerHold.Enabled = False
         locY = m_frm.Location.Y
 
         m_frm.Refresh()
@@ -98,8 +98,8 @@ Friend Class PopUpForm
         If locY < m_Y Then
             m_frm.Location = New System.Drawing.Point(m_X - m_frm.Width, locY + 8)
         Else
-            m_timer2.Stop()
-            m_timer2.Enabled = False
+            m_timerFall.Stop()
+            m_timerFall.Enabled = False
             m_frm.Dispose()
         End If
     End Sub

@@ -119,13 +119,13 @@ Public Class MenuTests
         Dim press = Sub(name As String) CType(Field(b, name), ToolStripItem).PerformClick()
         press("btnWindowCascade")
         Assert.Equal(New Point(one.Left + 20, one.Top + 20), two.Location)
-        press("btnWindowTitle")
+        press("btnWindowTile")
         Assert.Equal(one.Bottom, two.Top)
         press("btnWindowsMaximize")
         Assert.Equal(one.Bounds, two.Bounds)
         ' Minimizing all (btnWindowsArrangeIcon) needs a window manager, which Xvfb runs without.
         ' The help panel's commands reach the bar too.
-        CType(Field(Help(b), "btntsFormsCascate"), ToolStripItem).PerformClick()
+        CType(Field(Help(b), "btntsFormsCascade"), ToolStripItem).PerformClick()
         Assert.Equal(New Point(one.Left + 20, one.Top + 20), two.Location)
         CType(Field(Help(b), "btntsFormsCloseAll"), ToolStripItem).PerformClick()
         Assert.True(one.IsDisposed And two.IsDisposed)

@@ -18,7 +18,7 @@ Public Class MessageBoxTests
         Dim result = Answer("frmMessageBox",
             Sub(f)
                 seen = Visible(f) : title = f.Text : message = Find(Of Label)(f, "lblMessage").Text : active = f.ActiveControl.Text
-                info = Find(Of Control)(f, "btnInfo").Visible : icon = Find(Of PictureBox)(f, "ingIcon").Image
+                info = Find(Of Control)(f, "btnInfo").Visible : icon = Find(Of PictureBox)(f, "imgIcon").Image
                 Ui.Click(f, click)
             End Sub,
             Function() Dialog.Show("Testo", "Titolo", buttons, Dialog.Icon.Question))

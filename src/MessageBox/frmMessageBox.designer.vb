@@ -23,12 +23,12 @@ Partial Class frmMessageBox
         Me.txtDetails = New System.Windows.Forms.TextBox
         Me.lblMessage = New System.Windows.Forms.Label
         Me.btnInfo = New System.Windows.Forms.Button
-        Me.ingIcon = New System.Windows.Forms.PictureBox
+        Me.imgIcon = New System.Windows.Forms.PictureBox
         Me.pnlMessage = New System.Windows.Forms.Panel
         Me.btn03 = New fenlaVio.Windows.Form.Button
         Me.btn02 = New fenlaVio.Windows.Form.Button
         Me.btn01 = New fenlaVio.Windows.Form.Button
-        CType(Me.ingIcon, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imgIcon, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.pnlMessage.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -69,16 +69,16 @@ Partial Class frmMessageBox
         Me.btnInfo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnInfo.UseVisualStyleBackColor = True
         '
-        'ingIcon
+        'imgIcon
         '
-        Me.ingIcon.BackColor = System.Drawing.Color.White
-        Me.ingIcon.Image = My.Resources.Resources.Information_32
-        Me.ingIcon.Location = New System.Drawing.Point(0, 0)
-        Me.ingIcon.Name = "ingIcon"
-        Me.ingIcon.Size = New System.Drawing.Size(70, 100)
-        Me.ingIcon.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
-        Me.ingIcon.TabIndex = 4
-        Me.ingIcon.TabStop = False
+        Me.imgIcon.BackColor = System.Drawing.Color.White
+        Me.imgIcon.Image = My.Resources.Resources.Information_32
+        Me.imgIcon.Location = New System.Drawing.Point(0, 0)
+        Me.imgIcon.Name = "imgIcon"
+        Me.imgIcon.Size = New System.Drawing.Size(70, 100)
+        Me.imgIcon.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
+        Me.imgIcon.TabIndex = 4
+        Me.imgIcon.TabStop = False
         '
         'pnlMessage
         '
@@ -139,7 +139,7 @@ Partial Class frmMessageBox
         Me.Controls.Add(Me.btn03)
         Me.Controls.Add(Me.btn02)
         Me.Controls.Add(Me.btn01)
-        Me.Controls.Add(Me.ingIcon)
+        Me.Controls.Add(Me.imgIcon)
         Me.Controls.Add(Me.btnInfo)
         Me.Controls.Add(Me.txtDetails)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -150,7 +150,7 @@ Partial Class frmMessageBox
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Titolo"
-        CType(Me.ingIcon, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgIcon, System.ComponentModel.ISupportInitialize).EndInit()
         Me.pnlMessage.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -159,7 +159,7 @@ Partial Class frmMessageBox
     Friend WithEvents txtDetails As System.Windows.Forms.TextBox
     Friend WithEvents lblMessage As System.Windows.Forms.Label
     Friend WithEvents btnInfo As System.Windows.Forms.Button
-    Friend WithEvents ingIcon As System.Windows.Forms.PictureBox
+    Friend WithEvents imgIcon As System.Windows.Forms.PictureBox
     Friend WithEvents btn01 As fenlaVio.Windows.Form.Button
     Friend WithEvents btn02 As fenlaVio.Windows.Form.Button
     Friend WithEvents btn03 As fenlaVio.Windows.Form.Button

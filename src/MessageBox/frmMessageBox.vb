@@ -72,16 +72,16 @@ Partial Friend Class frmMessageBox
             m_icon = Value
             Select Case m_icon
                 Case Dialog.Icon.Exclamation
-                    ingIcon.Image = My.Resources.exclamation_32
+                    imgIcon.Image = My.Resources.exclamation_32
                 Case Dialog.Icon.Warning
-                    ingIcon.Image = My.Resources.Warning_32
+                    imgIcon.Image = My.Resources.Warning_32
                 Case Dialog.Icon.Errors
-                    ingIcon.Image = My.Resources.error_32
+                    imgIcon.Image = My.Resources.error_32
                 Case Dialog.Icon.Question
-                    ingIcon.Image = My.Resources.question_32
+                    imgIcon.Image = My.Resources.question_32
                 ' Information and any unlisted value share the default image.
                 Case Else
-                    ingIcon.Image = My.Resources.Information_32
+                    imgIcon.Image = My.Resources.Information_32
             End Select
         End Set
     End Property
@@ -171,7 +171,6 @@ Partial Friend Class frmMessageBox
         'dimensiona l'etichetta del messaggio
         If lblMessage.Text <> String.Empty Then
             Dim g As Graphics = lblMessage.CreateGraphics()
-            Dim old = lblMessage.Height
             ' Measuring at the label's width wraps the text, so the label grows with the line
             ' count. The panel scrolls once it passes 100 pixels.
             Dim s As SizeF = g.MeasureString(lblMessage.Text, lblMessage.Font, lblMessage.Width)

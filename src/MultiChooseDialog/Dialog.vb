@@ -24,28 +24,28 @@ Namespace MultiChooseDialog
 #End Region
 
 #Region "Methods"
-        Public Shadows Sub AddItem(ByVal text As String, ByVal ToolTipText As String)
+        Public Sub AddItem(ByVal text As String, ByVal ToolTipText As String)
             ' The value is empty, so the button's value becomes its position.
             AddItem(New ListItem(text, String.Empty), ToolTipText)
         End Sub
 
-        Public Shadows Sub AddItem(ByVal text As String, ByVal value As String, ByVal ToolTipText As String)
+        Public Sub AddItem(ByVal text As String, ByVal value As String, ByVal ToolTipText As String)
             AddItem(New ListItem(text, value), ToolTipText)
         End Sub
 
-        Public Shadows Sub AddItem(ByVal text As String, ByVal value As String, ByVal image As System.Drawing.Image, ByVal ToolTipText As String)
+        Public Sub AddItem(ByVal text As String, ByVal value As String, ByVal image As System.Drawing.Image, ByVal ToolTipText As String)
             AddItem(New ListItem(text, value), ToolTipText, image)
         End Sub
 
-        Public Shadows Sub AddItem(ByVal text As String, ByVal value As String, ByVal enabled As Boolean, ByVal ToolTipText As String)
+        Public Sub AddItem(ByVal text As String, ByVal value As String, ByVal enabled As Boolean, ByVal ToolTipText As String)
             AddItem(New ListItem(text, value, enabled), ToolTipText)
         End Sub
 
-        Public Shadows Sub AddItem(ByVal text As String, ByVal value As String, ByVal image As System.Drawing.Image, ByVal enabled As Boolean, ByVal ToolTipText As String)
+        Public Sub AddItem(ByVal text As String, ByVal value As String, ByVal image As System.Drawing.Image, ByVal enabled As Boolean, ByVal ToolTipText As String)
             AddItem(New ListItem(text, value, enabled), ToolTipText, image)
         End Sub
 
-        Public Shadows Sub AddItem(ByVal item As ListItem, Optional ByVal ToolTipText As String = "", Optional ByVal Image As System.Drawing.Image = Nothing)
+        Public Sub AddItem(ByVal item As ListItem, Optional ByVal ToolTipText As String = "", Optional ByVal Image As System.Drawing.Image = Nothing)
             Dim item_ts As ToolStripButton
 
             Try
@@ -99,7 +99,7 @@ Namespace MultiChooseDialog
             End Try
         End Sub
 
-        Public Shadows Function Show() As ToolStripButton
+        Public Function Show() As ToolStripButton
             With m_frm
                 .ts.Focus()
                 If .ts.Items.Count > 0 Then

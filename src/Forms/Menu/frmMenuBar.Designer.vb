@@ -27,7 +27,7 @@ Partial Class frmMenuBar
         Me.lblAction = New System.Windows.Forms.ToolStripStatusLabel()
         Me.btnWindows = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnWindowCascade = New System.Windows.Forms.ToolStripMenuItem()
-        Me.btnWindowTitle = New System.Windows.Forms.ToolStripMenuItem()
+        Me.btnWindowTile = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnWindowsMaximize = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnWindowsArrangeIcon = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnWindowClose = New System.Windows.Forms.ToolStripMenuItem()
@@ -92,7 +92,7 @@ Partial Class frmMenuBar
         'btnWindows
         '
         Me.btnWindows.BackColor = System.Drawing.Color.Transparent
-        Me.btnWindows.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnWindowCascade, Me.btnWindowTitle, Me.btnWindowsMaximize, Me.btnWindowsArrangeIcon, Me.btnWindowClose, Me.btnWindowSeparator})
+        Me.btnWindows.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnWindowCascade, Me.btnWindowTile, Me.btnWindowsMaximize, Me.btnWindowsArrangeIcon, Me.btnWindowClose, Me.btnWindowSeparator})
         Me.btnWindows.ForeColor = System.Drawing.Color.Gainsboro
         Me.btnWindows.Image = My.Resources.Resources.windows
         Me.btnWindows.Name = "btnWindows"
@@ -105,11 +105,11 @@ Partial Class frmMenuBar
         Me.btnWindowCascade.Size = New System.Drawing.Size(155, 22)
         Me.btnWindowCascade.Text = "&Sovrapponi"
         '
-        'btnWindowTitle
+        'btnWindowTile
         '
-        Me.btnWindowTitle.Name = "btnWindowTitle"
-        Me.btnWindowTitle.Size = New System.Drawing.Size(155, 22)
-        Me.btnWindowTitle.Text = "&Affianca "
+        Me.btnWindowTile.Name = "btnWindowTile"
+        Me.btnWindowTile.Size = New System.Drawing.Size(155, 22)
+        Me.btnWindowTile.Text = "&Affianca "
         '
         'btnWindowsMaximize
         '
@@ -286,7 +286,7 @@ Partial Class frmMenuBar
     Friend WithEvents btnMenu As System.Windows.Forms.PictureBox
     Friend WithEvents btnWindows As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnWindowCascade As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnWindowTitle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnWindowTile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnWindowsArrangeIcon As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnWindowClose As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnInfo As System.Windows.Forms.ToolStripMenuItem

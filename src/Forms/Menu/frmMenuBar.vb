@@ -360,7 +360,7 @@ Namespace Forms.Menu
                     'controllo se voglio sovrapporre le finestre
                     If m_frmControlPanel.chkMenuTileOnSelected.Checked Then
                         'sovrappongo le finestre aperte
-                        btnWindowTitle_Click(btnWindowTitle, System.EventArgs.Empty)
+                        btnWindowTile_Click(btnWindowTile, System.EventArgs.Empty)
                     End If
 
                     'Controllo se devo chiudere il menu alla persorrenza del form
@@ -596,7 +596,7 @@ Namespace Forms.Menu
             btnWindowCascade.Enabled = m_ChildForm.Count > 0
             ' Window commands are re-synced once per tick, every 1000 ms, so they can lag up to a
             ' second behind an open or close.
-            btnWindowTitle.Enabled = m_ChildForm.Count > 0
+            btnWindowTile.Enabled = m_ChildForm.Count > 0
             btnWindowsMaximize.Enabled = m_ChildForm.Count > 0
             btnWindowsArrangeIcon.Enabled = m_ChildForm.Count > 0
             btnWindowClose.Enabled = m_ChildForm.Count > 0
@@ -606,8 +606,8 @@ Namespace Forms.Menu
                 btnWindows.DropDownItems.Remove(btnWindowSeparator)
             End If
 
-            m_frmHelp.btntsFormsCascate.Visible = m_ChildForm.Count > 0
-            m_frmHelp.btntsFormsTitle.Visible = m_ChildForm.Count > 0
+            m_frmHelp.btntsFormsCascade.Visible = m_ChildForm.Count > 0
+            m_frmHelp.btntsFormsTile.Visible = m_ChildForm.Count > 0
             m_frmHelp.btntsFormsMaximize.Visible = m_ChildForm.Count > 0
             m_frmHelp.btntsFormsArrangeIcon.Visible = m_ChildForm.Count > 0
             m_frmHelp.btntsFormsCloseAll.Visible = m_ChildForm.Count > 0
@@ -739,7 +739,7 @@ Namespace Forms.Menu
         End Sub
 
         'Affanca pagina web
-        Friend Sub btnWindowTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWindowTitle.Click
+        Friend Sub btnWindowTile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWindowTile.Click
 
             ' This guard keeps the height share from dividing by zero when no child is open.
             If m_ChildForm.Count > 0 Then
@@ -988,7 +988,7 @@ Namespace Forms.Menu
             'controllo che la finestra deve affiancare gli altri form
             If chkMenuTileOnSelected Then
                 'sovrappongo le finestre aperte
-                btnWindowTitle_Click(btnWindowTitle, System.EventArgs.Empty)
+                btnWindowTile_Click(btnWindowTile, System.EventArgs.Empty)
             End If
         End Sub
 

@@ -34,7 +34,7 @@ Partial Class frmMenuCompact
         Me.btnInfo = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnWindows = New System.Windows.Forms.ToolStripDropDownButton()
         Me.btnWindowCascade = New System.Windows.Forms.ToolStripMenuItem()
-        Me.btnWindowTitle = New System.Windows.Forms.ToolStripMenuItem()
+        Me.btnWindowTile = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnWindowsMaximize = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnWindowsArrangeIcon = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnWindowClose = New System.Windows.Forms.ToolStripMenuItem()
@@ -150,7 +150,7 @@ Partial Class frmMenuCompact
         '
         Me.btnWindows.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
         Me.btnWindows.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.btnWindows.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnWindowCascade, Me.btnWindowTitle, Me.btnWindowsMaximize, Me.btnWindowsArrangeIcon, Me.btnWindowClose})
+        Me.btnWindows.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnWindowCascade, Me.btnWindowTile, Me.btnWindowsMaximize, Me.btnWindowsArrangeIcon, Me.btnWindowClose})
         Me.btnWindows.Image = Global.fenlaVio.Windows.Form.My.Resources.Resources.windows_32
         Me.btnWindows.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnWindows.Name = "btnWindows"
@@ -164,11 +164,11 @@ Partial Class frmMenuCompact
         Me.btnWindowCascade.Size = New System.Drawing.Size(155, 22)
         Me.btnWindowCascade.Text = "&Sovrapponi"
         '
-        'btnWindowTitle
+        'btnWindowTile
         '
-        Me.btnWindowTitle.Name = "btnWindowTitle"
-        Me.btnWindowTitle.Size = New System.Drawing.Size(155, 22)
-        Me.btnWindowTitle.Text = "&Affianca "
+        Me.btnWindowTile.Name = "btnWindowTile"
+        Me.btnWindowTile.Size = New System.Drawing.Size(155, 22)
+        Me.btnWindowTile.Text = "&Affianca "
         '
         'btnWindowsMaximize
         '
@@ -396,7 +396,7 @@ Partial Class frmMenuCompact
     Friend WithEvents SplitterAssistant As System.Windows.Forms.Splitter
     Friend WithEvents btnWindows As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents btnWindowCascade As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnWindowTitle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnWindowTile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnWindowsMaximize As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnWindowsArrangeIcon As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnWindowClose As System.Windows.Forms.ToolStripMenuItem

@@ -213,7 +213,7 @@ Public Class frmMenuCompact
         ' least one child is open, since nothing else updates them when the list changes.
         Me.lblDate.Text = Now.ToLongTimeString & " di " & Now.ToLongDateString
         btnWindowCascade.Enabled = m_ChildForm.Count > 0
-        btnWindowTitle.Enabled = m_ChildForm.Count > 0
+        btnWindowTile.Enabled = m_ChildForm.Count > 0
         btnWindowsMaximize.Enabled = m_ChildForm.Count > 0
         btnWindowsArrangeIcon.Enabled = m_ChildForm.Count > 0
         btnWindowClose.Enabled = m_ChildForm.Count > 0
@@ -278,7 +278,7 @@ Public Class frmMenuCompact
         End If
     End Sub
 
-    Friend Sub btnWindowTitle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWindowTitle.Click
+    Friend Sub btnWindowTile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWindowTile.Click
         ' The guard also avoids dividing by zero below.
         If m_ChildForm.Count > 0 Then
             Dim point As Point = New Point(0, 0)

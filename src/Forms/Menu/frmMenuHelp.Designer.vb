@@ -28,8 +28,8 @@ Partial Class frmMenuHelp
         Me.pnlHelp = New System.Windows.Forms.Panel()
         Me.tsForms = New System.Windows.Forms.ToolStrip()
         Me.tsFormsContextMenuStrip = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.btntsFormsCascate = New System.Windows.Forms.ToolStripMenuItem()
-        Me.btntsFormsTitle = New System.Windows.Forms.ToolStripMenuItem()
+        Me.btntsFormsCascade = New System.Windows.Forms.ToolStripMenuItem()
+        Me.btntsFormsTile = New System.Windows.Forms.ToolStripMenuItem()
         Me.btntsFormsMaximize = New System.Windows.Forms.ToolStripMenuItem()
         Me.btntsFormsArrangeIcon = New System.Windows.Forms.ToolStripMenuItem()
         Me.btntsFormsCloseAll = New System.Windows.Forms.ToolStripMenuItem()
@@ -77,21 +77,21 @@ Partial Class frmMenuHelp
         '
         'tsFormsContextMenuStrip
         '
-        Me.tsFormsContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btntsFormsCascate, Me.btntsFormsTitle, Me.btntsFormsMaximize, Me.btntsFormsArrangeIcon, Me.btntsFormsCloseAll, Me.tsFormsToolStripMenuItem1, Me.btntsFormsHide, Me.tsFormsToolStripMenuItem2, Me.btntsFormsAssistant})
+        Me.tsFormsContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btntsFormsCascade, Me.btntsFormsTile, Me.btntsFormsMaximize, Me.btntsFormsArrangeIcon, Me.btntsFormsCloseAll, Me.tsFormsToolStripMenuItem1, Me.btntsFormsHide, Me.tsFormsToolStripMenuItem2, Me.btntsFormsAssistant})
         Me.tsFormsContextMenuStrip.Name = "tsFormsContextMenuStrip"
         Me.tsFormsContextMenuStrip.Size = New System.Drawing.Size(227, 170)
         '
-        'btntsFormsCascate
+        'btntsFormsCascade
         '
-        Me.btntsFormsCascate.Name = "btntsFormsCascate"
-        Me.btntsFormsCascate.Size = New System.Drawing.Size(226, 22)
-        Me.btntsFormsCascate.Text = "Sovrapponi"
+        Me.btntsFormsCascade.Name = "btntsFormsCascade"
+        Me.btntsFormsCascade.Size = New System.Drawing.Size(226, 22)
+        Me.btntsFormsCascade.Text = "Sovrapponi"
         '
-        'btntsFormsTitle
+        'btntsFormsTile
         '
-        Me.btntsFormsTitle.Name = "btntsFormsTitle"
-        Me.btntsFormsTitle.Size = New System.Drawing.Size(226, 22)
-        Me.btntsFormsTitle.Text = "Affianca"
+        Me.btntsFormsTile.Name = "btntsFormsTile"
+        Me.btntsFormsTile.Size = New System.Drawing.Size(226, 22)
+        Me.btntsFormsTile.Text = "Affianca"
         '
         'btntsFormsMaximize
         '
@@ -181,8 +181,8 @@ Partial Class frmMenuHelp
     Friend WithEvents SplitterAssistant As System.Windows.Forms.Splitter
     Friend WithEvents Assistant As fenlaVio.Windows.Form.Assistant.Assistant
     Friend WithEvents tsFormsContextMenuStrip As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents btntsFormsCascate As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btntsFormsTitle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btntsFormsCascade As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btntsFormsTile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btntsFormsMaximize As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btntsFormsArrangeIcon As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btntsFormsCloseAll As System.Windows.Forms.ToolStripMenuItem

@@ -1,14 +1,13 @@
 Option Strict On
 Option Explicit On
 
-Imports fenlaVio.Windows.Form.Forms.Toolbar
 Imports fenlaVio.Windows.Form.MessageBox
 
 Namespace Forms.Menu
 Friend Class frmMenuHelp
 
     Public Event Applications_Hide()
-    Private Sub btntsFormsCascate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btntsFormsCascate.Click
+    Private Sub btntsFormsCascade_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btntsFormsCascade.Click
         Try
             ' The owner must be a frmMenuBar. Another owner fails the cast and no owner fails the
             ' call, and both errors are shown here. The sender passed is Nothing.
@@ -18,9 +17,9 @@ Friend Class frmMenuHelp
         End Try
     End Sub
 
-    Private Sub btntsFormsTitle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btntsFormsTitle.Click
+    Private Sub btntsFormsTile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btntsFormsTile.Click
         Try
-            CType(Me.Owner, frmMenuBar).btnWindowTitle_Click(Nothing, EventArgs.Empty)
+            CType(Me.Owner, frmMenuBar).btnWindowTile_Click(Nothing, EventArgs.Empty)
         Catch ex As Exception
             Dialog.Show(ex)
         End Try
