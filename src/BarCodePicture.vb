@@ -102,7 +102,7 @@ Partial Public Class BarCodePicture
         '
         'BarCodePicture
         '
-        Me.Name = "IvaBox"
+        Me.Name = "BarCodePicture"
         Me.Size = New System.Drawing.Size(258, 29)
         Me.ResumeLayout(False)
 

@@ -106,7 +106,6 @@ Public Class Chart : Inherits UserControl
     ''' chart.
     ''' </summary>
     Public Sub Preview(Optional note As String = "")
-        m_PrintNote = String.Empty
         m_PrintNote = note
         m_PrintPreviewDialog.ShowDialog()
     End Sub
@@ -235,7 +234,6 @@ Public Class Chart : Inherits UserControl
                 p = _serie.GetNewPoint
                 p.X = Today.AddDays(7)
                 p.Caption = Today.AddDays(7)
-                p.Caption = Today.AddDays(7)
                 p.Y = 70
                 p.Color = System.Drawing.Color.Green
                 _serie.AddPoint(p)
@@ -276,7 +274,7 @@ Public Class Chart : Inherits UserControl
     ''' With init True, the sample data and print objects are reloaded; with False, the chart
     ''' only repaints.
     ''' </summary>
-    Private Sub m_DrawStylee_Refresh(init As Boolean) Handles m_DrawStyle.Refresh
+    Private Sub m_DrawStyle_Refresh(init As Boolean) Handles m_DrawStyle.Refresh
         If init Then Me.Init() Else Refresh()
     End Sub
 
@@ -291,7 +289,7 @@ Public Class Chart : Inherits UserControl
     ''' <summary>
     ''' Repaints on every size change so the drawing follows the new Width and Height.
     ''' </summary>
-    Private Sub ChartBar_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub Chart_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Refresh()
     End Sub
 

@@ -120,7 +120,7 @@ Public Class TabControl
     ''' sender is late-bound, so one handler serves both buttons. The hovered button is brought to
     ''' front because the two overlap by one pixel.
     ''' </summary>
-    Private Sub m_Hover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnClose.MouseHover, m_btnNavigation.MouseHover
+    Private Sub m_btn_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnClose.MouseHover, m_btnNavigation.MouseHover
         sender.FlatAppearance.BorderSize = 1
         sender.BringToFront()
     End Sub

@@ -22,7 +22,7 @@ Namespace DoubleProgressBar
 #End Region
 
 
-#Region "Propriet "
+#Region "Proprietà "
 
         Public Property BorderColor() As Color
             Get

@@ -48,8 +48,7 @@ Namespace PregressList
         Public Function GetNewItem(Optional status As ProgressListItem.ItemStatus = ProgressListItem.ItemStatus.None) As ProgressListItem
             ' The new item is bound to the owning list but not added. Pass it to AddItem to show
             ' it.
-            Dim oLi As New ProgressListItem(status, m_ProgressList)
-            Return oLi
+            Return New ProgressListItem(status, m_ProgressList)
         End Function
 
         Public Sub Remove(ByVal item As ProgressListItem)
@@ -64,7 +63,7 @@ Namespace PregressList
             If index >= 0 Then
                 m_Items.Remove(index + 1)
             End If
-            Dim i As Single = 0
+            Dim i As Integer = 0
 
             ' Renumber the remaining items 0..Count-1. Example: removing index 1 of three leaves
             ' indexes 0 and 1.
