@@ -68,7 +68,7 @@ Friend Class frmImageEdit
 
 #Region " Form Event "
 
-    Private Sub frmPhotoEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmImageEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         imgPhotoResize()
     End Sub
 
@@ -76,14 +76,14 @@ Friend Class frmImageEdit
     ''' Resize fires repeatedly, including on maximize, and each time rebuilds the image from the
     ''' original.
     ''' </summary>
-    Private Sub frmPhotoEdit_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmImageEdit_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         imgPhotoResize()
     End Sub
 
     ''' <summary>
     ''' Releases the images held by the form when it closes.
     ''' </summary>
-    Private Sub frmPhotoEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmImageEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         imgPhotoToEdit.Image.Dispose()
         imgPhotoToEdit.Image = Nothing
 
@@ -157,7 +157,7 @@ Friend Class frmImageEdit
                 If shown IsNot Nothing Then shown.Dispose()
 
                 ' This shows the size on screen after zoom, not the stored size.
-                lblSize.Text = "Dimensione: " & imgPhotoToEdit.Image.Width & "x" & imgPhotoToEdit.Image.Height & "   " & ""
+                lblSize.Text = "Dimensione: " & imgPhotoToEdit.Image.Width & "x" & imgPhotoToEdit.Image.Height & "   "
             End If
         Catch ex As Exception
             fenlaVio.Windows.Form.MessageBox.Dialog.Show(ex)

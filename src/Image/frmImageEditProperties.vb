@@ -44,12 +44,12 @@ Friend Class frmImageEditProperties
             If txtWidth.Value = 0 Then txtWidth.Value = 1
             If txtHeight.Value = 0 Then txtHeight.Value = 1
             If chkSizeEgual.Checked Then
-                Dim maxKey As Object = sender.Name
-                If maxKey = txtWidth.Name Then
+                Dim senderName As String = sender.Name
+                If senderName = txtWidth.Name Then
                     ' For an original of 200x100 and a typed width of 300, height becomes (300 /
                     ' 200) * 100 = 150.
                     txtHeight.Value = (txtWidth.Value / m_Width) * m_Height
-                ElseIf maxKey = txtHeight.Name Then
+                ElseIf senderName = txtHeight.Name Then
                     txtWidth.Value = (m_Width / m_Height) * txtHeight.Value
                 End If
             End If

@@ -1,4 +1,3 @@
-Imports fenlaVio.Text
 Imports System.IO
 Imports fenlaVio.IO
 Imports System.Threading
@@ -74,7 +73,7 @@ Public Class ImageGalleryPreview
 
 #Region "Event declaration"
 
-    Public Shadows Event Preview_Changed(ByVal value As Boolean)
+    Public Event Preview_Changed(ByVal value As Boolean)
 
     Public Event SelectedThumbChanged(ByVal Index As Integer, ByVal ImageFile As FileInfo)
     Public Event ThumbMouseDoubleClick(ByVal Index As Integer, ByVal ImageFile As FileInfo)
@@ -385,10 +384,10 @@ Public Class ImageGalleryPreview
         End If
     End Sub
 
-    Private Delegate Sub SetImageItemCallback(ByVal ItemIndex As Integer, ByVal Size As Size)
+    Private Delegate Sub SetImageSizeCallback(ByVal ItemIndex As Integer, ByVal Size As Size)
     Private Sub SetImageSize(ByVal ItemIndex As Integer, ByVal Size As Size)
         If Me.lvPhotoImage.InvokeRequired Then
-            Dim callBack As New SetImageItemCallback(AddressOf SetImageSize)
+            Dim callBack As New SetImageSizeCallback(AddressOf SetImageSize)
             Me.Invoke(callBack, New Object() {ItemIndex, Size})
         Else
             Dim ImageGalleryItemLvwItem As ImageGalleryItem = Me.lvPhotoImage.Items(ItemIndex)
