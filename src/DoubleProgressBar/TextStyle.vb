@@ -14,8 +14,6 @@ Namespace DoubleProgressBar
             ' A new style has a non-empty caption, so the control reserves a caption area until
             ' Caption is cleared.
             m_Caption = "Inserire l'etichetta"
-            m_AutoSize = True
-            m_Alignment = HeaderAlignmentType.Left
         End Sub
 
 #End Region
