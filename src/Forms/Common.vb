@@ -24,12 +24,8 @@ Public Module Common
         Dim frm As System.Windows.Forms.Form = sender.tag
         Dim mouseLocation As Point = frm.PointToClient(System.Windows.Forms.Control.MousePosition)
 
-        Dim formWidth As Integer = frm.ClientSize.Width
-        Dim formHeight As Integer = frm.ClientSize.Height
-
-        ' mouseLocation is in client coordinates, so the client area starts at 0, 0.
-        Dim clientAreaRect As Rectangle = New Rectangle(0, 0, formWidth, formHeight)
-        If clientAreaRect.Contains(mouseLocation) Then
+        ' mouseLocation is in client coordinates, as is the client rectangle.
+        If frm.ClientRectangle.Contains(mouseLocation) Then
             frm.Activate()
         End If
     End Sub
