@@ -105,24 +105,13 @@ Public Class WebBoxTests
     End Function
 
     <Fact>
-    Public Sub ActiveOnMouseEnterActivatesTheFormUnderTheMouse()
+    Public Sub ActiveOnMouseEnterActivatesTheFormWhoseClientAreaIsUnderTheMouse()
         Dim back = Watched(), parent = back.MdiParent
         Try
-            Cursor.Position = parent.MdiChildren.Last().PointToScreen(New Point(100, 100))
-            Assert.False(WaitFor(Function() parent.ActiveMdiChild Is back, 1.5))
-            Cursor.Position = back.PointToScreen(New Point(100, 100))
-            Assert.True(WaitFor(Function() parent.ActiveMdiChild Is back, 3))
-        Finally
-            parent.Dispose()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub ActiveOnMouseEnterWatchesTheClientAreaOnly()
-        Dim back = Watched(), parent = back.MdiParent
-        Try
-            Cursor.Position = back.PointToScreen(New Point(back.ClientSize.Width + 1, back.ClientSize.Height + 1))
-            Assert.False(WaitFor(Function() parent.ActiveMdiChild Is back, 1.5))
+            For Each outside In {parent.MdiChildren.Last().PointToScreen(New Point(100, 100)), back.PointToScreen(New Point(back.ClientSize.Width + 1, back.ClientSize.Height + 1))}
+                Cursor.Position = outside
+                Assert.False(WaitFor(Function() parent.ActiveMdiChild Is back, 1.5))
+            Next
             Cursor.Position = back.PointToScreen(New Point(0, 0))
             Assert.True(WaitFor(Function() parent.ActiveMdiChild Is back, 3))
         Finally
